@@ -1,0 +1,60 @@
+Partial Class frmAudio
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents _txtRate_4 As System.Windows.Forms.TextBox
+	Public WithEvents _txtRate_3 As System.Windows.Forms.TextBox
+	Public WithEvents _txtRate_2 As System.Windows.Forms.TextBox
+	Public WithEvents _txtRate_1 As System.Windows.Forms.TextBox
+	Public WithEvents _txtRate_0 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_13 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_12 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_11 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_10 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_9 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_8 As System.Windows.Forms.TextBox
+	Public WithEvents _optLoc_13 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_12 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_11 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_10 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_9 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_8 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_7 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_6 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_5 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_4 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_3 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_2 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_1 As System.Windows.Forms.RadioButton
+	Public WithEvents _optLoc_0 As System.Windows.Forms.RadioButton
+	Public WithEvents cmdChange As System.Windows.Forms.Button
+	Public WithEvents cmdErase As System.Windows.Forms.Button
+	Public WithEvents cmdDirectory As System.Windows.Forms.Button
+	Public WithEvents _txtMsg_0 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_1 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_2 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_3 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_4 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_5 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_6 As System.Windows.Forms.TextBox
+	Public WithEvents _txtMsg_7 As System.Windows.Forms.TextBox
+	Public WithEvents prbLoading As System.Windows.Forms.ProgressBar
+	Public WithEvents lblMissing As System.Windows.Forms.Label
+	Public WithEvents lblVol As System.Windows.Forms.Label
+	Public WithEvents lblVol2 As System.Windows.Forms.Label
+	Public WithEvents lblRate1 As System.Windows.Forms.Label
+	Public WithEvents lblRate As System.Windows.Forms.Label
+	Public WithEvents lblUsage1 As System.Windows.Forms.Label
+	Public WithEvents lblFile2 As System.Windows.Forms.Label
+	Public WithEvents lblMem2 As System.Windows.Forms.Label
+	Public WithEvents lblMem1 As System.Windows.Forms.Label
+	Public WithEvents lblSize As System.Windows.Forms.Label
+	Public WithEvents lblTitle As System.Windows.Forms.Label
+	Public WithEvents fraMessage As System.Windows.Forms.GroupBox
+	Public WithEvents lblName As System.Windows.Forms.Label
+	Public WithEvents cmbDelay As Microsoft.VisualBasic.Compatibility.VB6.ComboBoxArray
+	Public WithEvents optLoc As Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray
+	Public WithEvents txtMsg As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+	Public WithEvents txtRate As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+	Public WithEvents txtVol As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+#End Region 
+End Class
