@@ -11,6 +11,7 @@ Public Class AnnounceClient
     Private MAC_Name_Collection As New Collections.Specialized.NameValueCollection
     Private AnnounceTimer As New Timers.Timer
     Private Lock As Boolean = False
+    Private DiscoveryTarget As String() = If(Environment.GetEnvironmentVariable("CTG2_DISCOVERY"), "255.255.255.255:30303").Split(":"c)
 
     Sub New()
         ' This is a one-shot timer. SendAnnounce turns it back on after each successful send, so a
@@ -67,7 +68,7 @@ Public Class AnnounceClient
             GlobalUDP.UDPClient.BeginReceive(AddressOf ReceiveCallback, GlobalUDP)
 
             ' Receive is already pending, so replies to this first broadcast are not missed.
-            GlobalUDP.UDPClient.Send(buf, buf.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse("255.255.255.255"), 30303))
+            GlobalUDP.UDPClient.Send(buf, buf.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(DiscoveryTarget(0)), CInt(DiscoveryTarget(1))))
             AnnounceTimer.Enabled = True
         Catch ex As Exception
             MessageBox.Show("Unable to transmit discovery message.  Check network connectivity, ensure that no other instances of this program are running and that port 30303 is not firewalled." & vbCrLf & ex.Message & vbCrLf & ex.StackTrace, "Error", MessageBoxButtons.OK)
@@ -94,7 +95,7 @@ Public Class AnnounceClient
             ' returns Nothing until they reply again. Boot state is kept.
             MAC_IP_Collection.Clear()
             Dim buf As Byte() = Encoding.ASCII.GetBytes("Discovery: Who is out there?")
-            GlobalUDP.UDPClient.Send(buf, buf.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse("255.255.255.255"), 30303))
+            GlobalUDP.UDPClient.Send(buf, buf.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(DiscoveryTarget(0)), CInt(DiscoveryTarget(1))))
             AnnounceTimer.Enabled = True
         Catch ex As ObjectDisposedException
             'Do nothing

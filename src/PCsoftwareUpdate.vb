@@ -10,6 +10,15 @@ Public Class PCsoftwareUpdate
 
     Dim SFDVIPPFilename As String = ""
 
+    ''' <summary>
+    ''' Folder of the update server, ending in "/"; the environment variable CTG2_UPDATE_URL replaces it.
+    ''' </summary>
+    Friend Shared ReadOnly Property UpdateURL As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("CTG2_UPDATE_URL"), "https://updates.example/_install/")
+        End Get
+    End Property
+
     Private Sub VIPPFirmVersionDownload(sender As Object, e As OpenReadCompletedEventArgs)
         Dim stream As Stream
         Dim reader As StreamReader
@@ -101,7 +110,7 @@ Public Class PCsoftwareUpdate
     Private Async Function CheckForPCVersionAsync() As Task
         Try
             Using client As New HttpClient()
-                Dim uri As New Uri("https://updates.example/_install/CTG2APCver.txt")
+                Dim uri As New Uri(UpdateURL & "CTG2APCver.txt")
 
                 Dim PCreadString As String = Await client.GetStringAsync(uri)
 
@@ -150,7 +159,7 @@ Public Class PCsoftwareUpdate
                             TSPBSet(100, 0, 1, 0)
                             ' The whole installer is held in memory before writing, and no
                             ' progress is reported for it.
-                            Dim FWbytes() As Byte = Await client.GetByteArrayAsync("https://updates.example/_install/" & PCfilename)
+                            Dim FWbytes() As Byte = Await client.GetByteArrayAsync(UpdateURL & PCfilename)
                             File.WriteAllBytes(savefiledlg.FileName, FWbytes)
                             MsgBox("Download complete.")
                         End If
@@ -172,7 +181,7 @@ Public Class PCsoftwareUpdate
         ' Without ConfigureAwait(False), the awaits in DownloadFileAsync resume on the UI thread,
         ' so this callback may set ProgressBar1.Value directly. The 0 to 100 percentages match the
         ' range set by TSPBSet.
-        Await DownloadFileAsync("https://updates.example/_install/" & filename, directory, Sub(percentage) Me.ProgressBar1.Value = percentage)
+        Await DownloadFileAsync(UpdateURL & filename, directory, Sub(percentage) Me.ProgressBar1.Value = percentage)
         TSSLbl.Text &= " - Completed"
         If MsgBox("Close the software and run the installer?" & vbCrLf & "Would you like to view downloaded file?", MsgBoxStyle.YesNo, "Software Update Downloaded") = MsgBoxResult.Yes Then
             ' directory holds the full path chosen in the save dialog.

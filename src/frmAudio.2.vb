@@ -55,6 +55,30 @@ Partial Friend Class frmAudio
         cmdMain.Enabled = True
         cmbMissing.Enabled = True
     End Sub
+    ''' <summary>
+    ''' Undoes AllOff. The volume box, Do All and Abort stay off; Directory and Play come on only
+    ''' while connected.
+    ''' </summary>
+    Private Sub AllOn()
+        Dim intLp As Short
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        cmdChange.Enabled = True
+        cmdAbort.Enabled = False
+        cmdDirectory.Enabled = (strConnectStatus = "connected")
+        cmdPlay.Enabled = cmdDirectory.Enabled
+        cmdErase.Enabled = True
+        cmbDelay(0).Enabled = True
+        cmdMain.Enabled = True
+        cmdSave.Enabled = True
+        cmbMissing.Enabled = True
+        For intLp = 0 To 13
+            optLoc(intLp).Enabled = True
+            txtMsg(intLp).Enabled = True
+        Next
+        mnuFile.Enabled = True
+        mnuTools.Enabled = True
+        mnuHelp.Enabled = True
+    End Sub
     Private Sub Timer5_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer5.Tick
         Timer5.Enabled = False
         frmMain1.Show()
@@ -335,6 +359,36 @@ Partial Friend Class frmAudio
             strAns = frmMain1.SaxComm.Input
         Loop
         StatusBar1.Items.Item(1).Text = "Ready"
+    End Sub
+    Public Sub mnuToolsClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuToolsClear.Click
+        ClearCom()
+    End Sub
+    ''' <summary>
+    ''' The meter colour of slot i, as the designer sets ProgressBar(i + 1).
+    ''' </summary>
+    Private Function SetColor(ByVal i As Short) As Color
+        Dim Palette() As Color = {Color.Yellow, Color.Red, Color.Green, Color.Cyan, Color.Blue, _
+            Color.FromArgb(255, 192, 128), Color.FromArgb(128, 128, 255), Color.FromArgb(192, 240, 192), _
+            Color.Fuchsia, Color.FromArgb(192, 64, 0), Color.FromArgb(255, 255, 128), _
+            Color.FromArgb(255, 128, 128), Color.Gray, Color.Blue}
+        Return Palette(i)
+    End Function
+    ''' <summary>
+    ''' Empties slot i: the unit's copy when cmdErase reads "Erase" (connected), then the wave line
+    ''' and the slot's boxes and meter.
+    ''' </summary>
+    Private Sub ClearLocation(ByVal i As Short)
+        If cmdErase.Text = "Erase" Then EraseSlot(i)
+        strWaveFiles(i) = ""
+        txtMsg(i).Text = ""
+        txtRate(i).Text = ""
+        txtVol(i).Text = ""
+        txtVol(i).BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+        shpFill2(i).Value = 0
+        shpFill2(i).ForeColor = SetColor(i)
+    End Sub
+    Private Sub EraseSlot(ByVal i As Short)
+        ' TODO: send the unit's erase command for slot i (joined with the unit routines in modDeclarations.2.vb).
     End Sub
     Private Sub UpdateTasks(ByRef strFullPath As String)
         Dim I As Short

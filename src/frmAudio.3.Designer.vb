@@ -1,5 +1,53 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmAudio
 	Inherits System.Windows.Forms.Form
+    Private components As System.ComponentModel.IContainer
+    ''' <summary>
+    ''' Declared without WithEvents, so no Handles clause can attach to this control; the same holds
+    ''' for the three dialogs declared Public below.
+    ''' </summary>
+    Public ToolTip1 As System.Windows.Forms.ToolTip
+    ''' <summary>
+    ''' Public, so code outside the form can reach this dialog directly.
+    ''' </summary>
+    Public dlgPrintSelectColor As System.Windows.Forms.ColorDialog
+    Public dlgPrintSelectPrint As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    ''' <summary>
+    ''' ProgressBar1 to ProgressBar14 are numbered from 1, while the _txtMsg_, _txtRate_, _txtVol_
+    ''' and _optLoc_ suffixes run from 0 to 13, so the same slot carries a number one higher on its
+    ''' meter.
+    ''' </summary>
+    Friend WithEvents ProgressBar14 As NewProgressBar2
+    Friend WithEvents ProgressBar13 As NewProgressBar2
+    Friend WithEvents ProgressBar12 As NewProgressBar2
+    Friend WithEvents ProgressBar11 As NewProgressBar2
+    Friend WithEvents ProgressBar10 As NewProgressBar2
+    Friend WithEvents ProgressBar9 As NewProgressBar2
+    Friend WithEvents ProgressBar8 As NewProgressBar2
+    Friend WithEvents ProgressBar7 As NewProgressBar2
+    Friend WithEvents ProgressBar6 As NewProgressBar2
+    Friend WithEvents ProgressBar5 As NewProgressBar2
+    Friend WithEvents ProgressBar4 As NewProgressBar2
+    Friend WithEvents ProgressBar3 As NewProgressBar2
+    Friend WithEvents ProgressBar2 As NewProgressBar2
+    Friend WithEvents ProgressBar1 As NewProgressBar2
+    Friend WithEvents ProductManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+    Private intStart As Integer
+    ''' <summary>
+    ''' Starts as Nothing; comparing it with "" using = is True, but calling a method on it throws.
+    ''' </summary>
+    Private strDisplayMode As String
+    'Progress bar on Audio form and Radio boxes
+    Private memoryImage As Bitmap
+
+    ''' <summary>
+    ''' Starts False, so selection is unlocked when the form opens.
+    ''' </summary>
+    Private SelectionLocked As Boolean
+
 #Region "Windows Form Designer generated code "
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container

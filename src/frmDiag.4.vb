@@ -329,4 +329,30 @@ Partial Friend Class frmDiag
 
 #End Region
 
+#Region "Hex and checksum"
+
+    ''' <summary>
+    ''' The value of hex text such as "1F" or "0120"; 0 when the text is not hex.
+    ''' </summary>
+    Private Function Convert(ByVal s As String) As Integer
+        Integer.TryParse(Trim(s), Globalization.NumberStyles.HexNumber, Nothing, Convert)
+    End Function
+
+    Private Function StringNumber(ByVal hex2 As String) As Integer
+        Return Convert(hex2)
+    End Function
+
+    ''' <summary>
+    ''' True when the reply is bad: its bytes, the final CR included, do not sum to 0 mod 256.
+    ''' </summary>
+    Private Function CheckSum(ByVal reply As String) As Boolean
+        Dim intSum As Integer
+        For Each b As Byte In Encoding.GetEncoding(28591).GetBytes(reply)
+            intSum = intSum + b
+        Next
+        Return (intSum Mod 256) <> 0
+    End Function
+
+#End Region
+
 End Class

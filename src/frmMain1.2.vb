@@ -20,7 +20,7 @@ Partial Friend Class frmMain1
         frmAudio.TopMost = False
         Me.Hide()
     End Sub
-    Private Sub cmdClock_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClock.Click
+    Private Sub cmdClock_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClock.Click, mnuToolsSetup.Click
         frmSetupClock.Show()
         frmSetupClock.TopMost = True
         frmSetupClock.TopMost = False
@@ -418,7 +418,7 @@ RecvError:
         End If
         SaveIt()
     End Sub
-    Private Sub cmdSchedule_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSchedule.Click
+    Private Sub cmdSchedule_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSchedule.Click, mnuToolsViewschedules.Click
         Dim x As Short
 
         x = 0

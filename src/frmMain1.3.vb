@@ -6,7 +6,7 @@ Imports System.Globalization
 
 Partial Friend Class frmMain1
     Inherits System.Windows.Forms.Form
-    Private Sub cmdTriggers_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdTriggers.Click
+    Private Sub cmdTriggers_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdTriggers.Click, mnuToolsSetuptriggers.Click
         frmSetupInputs.Show()
         ' Setting TopMost on and off brings the form to the front without leaving it always on
         ' top.
@@ -15,6 +15,53 @@ Partial Friend Class frmMain1
     End Sub
     Private Sub fgrData_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles fgrData.DblClick
         blnDoubleClick = True
+    End Sub
+    ''' <summary>
+    ''' Fires 500 ms after a click, so a double click has set blnDoubleClick by then. A double click
+    ''' opens the event editor for the row (strEdit "new" or "edit"); a single click or a dragged
+    ''' range opens the block editor for the marked rows. Both open fresh.
+    ''' </summary>
+    Private Sub Timer2_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer2.Tick
+        Timer2.Enabled = False
+        If blnDoubleClick Then
+            frmEvent.Close()
+            frmEvent.Show()
+        Else
+            frmEditBlock.Close()
+            frmEditBlock.Show()
+        End If
+    End Sub
+    ''' <summary>
+    ''' Loading disables the grid; this gives it back 2 s later.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        fgrData.Enabled = True
+    End Sub
+    ''' <summary>
+    ''' Insertion sort of the records by CompareEvents; ties keep their order. The "" after the last
+    ''' record stays where it is.
+    ''' </summary>
+    Private Sub mnuToolsSorttasks_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuToolsSorttasks.Click
+        Dim I, J As Short
+        Dim strTemp As String
+
+        For I = 1 To intRecCount - 1
+            strTemp = strRecords(I)
+            J = I - 1
+            Do While J >= 0 AndAlso CompareEvents(strTemp, strRecords(J)) <> strRecords(J)
+                strRecords(J + 1) = strRecords(J)
+                J = J - 1
+            Loop
+            strRecords(J + 1) = strTemp
+        Next I
+
+        fgrData.Redraw = False
+        DisplayRecords()
+        AutoFitFlexGrid()
+        fgrData.Redraw = True
+        fgrData.Refresh()
+        strSaved = "notsaved"
     End Sub
     ''' <summary>
     ''' Treats a click as a range from the current grid row (the anchor) to the row under the mouse.

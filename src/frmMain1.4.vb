@@ -149,5 +149,18 @@ InvalidPort4:
 
     End Sub
 
+    ''' <summary>
+    ''' frmUserPass shows this form again and clears blnWait when it closes.
+    ''' </summary>
+    Public Sub mnuToolsSecuritycode_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuToolsSecuritycode.Click
+        If strConnectStatus <> "connected" Then
+            MsgBox("CTG-2A must be connected!")
+            Exit Sub
+        End If
+        blnWait = True
+        frmUserPass.Show()
+        Me.Hide()
+    End Sub
+
 
 End Class

@@ -120,6 +120,22 @@ Partial Friend Class frmMain1
         TimerScreenCapture.Enabled = False
     End Sub
 
+    ''' <summary>
+    ''' Started by LoadStage2 once the data port is open: reads the unit name and shows the menus.
+    ''' </summary>
+    Private Sub Timer8_Tick(sender As Object, e As EventArgs) Handles Timer8.Tick
+        Timer8.Enabled = False
+        If ReadName() = "error" Then
+            StatusBar1.Items(1).Text = "Error reading name!"
+        Else
+            StatusBar1.Items(1).Text = "Select a file or create a new one"
+        End If
+        StatusBar1.Items(0).Text = "CTG-2A is connected"
+        StatusBar1.Items(2).Text = "Unit name is """ & strUnitName & """"
+        FirstOn()
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+    End Sub
+
     Private Async Sub LoadStage2()
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -312,7 +328,7 @@ Open_data_files:
         Dim indexk As Short
         Dim indext As Short
         Dim found As Short                   'index into string where found
-        objReader = New System.IO.StreamReader(strSystemPath & "\Northgate Academy.dat")
+        objReader = New System.IO.StreamReader(strSystemPath & "\Contoso High School.dat")
         indext = 0
         Do While objReader.EndOfStream = False
             System.Windows.Forms.Application.DoEvents()
@@ -324,7 +340,7 @@ Open_data_files:
 
         Dim objWriter As System.IO.StreamWriter
         Try
-            objWriter = New System.IO.StreamWriter(strSystemPath & "\Northgate Academy.dat", False)
+            objWriter = New System.IO.StreamWriter(strSystemPath & "\Contoso High School.dat", False)
             Dim scan_upperlim As Short
             scan_upperlim = indext
             For indexk = 0 To scan_upperlim
@@ -351,7 +367,7 @@ Open_data_files:
             'Just stop trying
         End Try
 
-        objReader = New System.IO.StreamReader(strSystemPath & "\Northgate Company.dat")
+        objReader = New System.IO.StreamReader(strSystemPath & "\Contoso Business.dat")
         indext = 0
         Do While objReader.EndOfStream = False
             System.Windows.Forms.Application.DoEvents()
@@ -362,7 +378,7 @@ Open_data_files:
         objReader.Close()
 
         Try
-            objWriter = New System.IO.StreamWriter(strSystemPath & "\Northgate Company.dat", False)
+            objWriter = New System.IO.StreamWriter(strSystemPath & "\Contoso Business.dat", False)
             Dim scan_upperlim As Short
             scan_upperlim = indext
             For indexk = 0 To scan_upperlim
@@ -392,7 +408,7 @@ Open_data_files:
         'FIX PERMISSIONS
         Try
             If IsAdmin Then 'process as administrator
-                Dim fInfo As New IO.FileInfo(strSystemPath & "\Northgate Academy.dat")
+                Dim fInfo As New IO.FileInfo(strSystemPath & "\Contoso High School.dat")
                 Dim fSecurity As System.Security.AccessControl.FileSecurity = New System.Security.AccessControl.FileSecurity()
                 ' Add the FileSystemAccessRule to the security settings. 
                 Dim everyoneSID As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
@@ -407,7 +423,7 @@ Open_data_files:
                 fSecurity.SetAccessRuleProtection(True, False)
                 fInfo.SetAccessControl(fSecurity)
 
-                fInfo = New IO.FileInfo(strSystemPath & "\Northgate Company.dat")
+                fInfo = New IO.FileInfo(strSystemPath & "\Contoso Business.dat")
                 fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
                 'Set the new access settings.
                 fSecurity.SetAccessRuleProtection(True, False)

@@ -21,11 +21,11 @@ Friend Class frmQuickStart
 
         NICMACsetting = "NotSet"
 
-        If My.Computer.FileSystem.DirectoryExists(strRootDirectory & "\" & "Contoso") = False Then MkDir(strRootDirectory & "\" & "Contoso")
-        If My.Computer.FileSystem.DirectoryExists(strRootDirectory & "\" & "Contoso" & "\" & "Ctg-2") = False Then MkDir(strRootDirectory & "\" & "Contoso" & "\" & "Ctg-2")
+        If My.Computer.FileSystem.DirectoryExists(strRootDirectory & "\" & "Zenvizo") = False Then MkDir(strRootDirectory & "\" & "Zenvizo")
+        If My.Computer.FileSystem.DirectoryExists(strRootDirectory & "\" & "Zenvizo" & "\" & "Ctg-2") = False Then MkDir(strRootDirectory & "\" & "Zenvizo" & "\" & "Ctg-2")
 
         username = "admin"
-        password = "<password>"
+        password = "zenvizo"
         strUserPassDatabase = ""
 
         Dim xx As Short

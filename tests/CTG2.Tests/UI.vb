@@ -1,0 +1,86 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's forms on one message-loop thread, as the program does, and answers the
+''' message boxes they raise so that no test waits on a modal dialog.
+''' </summary>
+Public Module UI
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Private host As Control
+    Private ReadOnly ready As New ManualResetEvent(False)
+
+    Sub New()
+        Dim t As New Thread(AddressOf Loop1) With {.IsBackground = True}
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub Loop1()
+        host = New Control
+        host.CreateControl()
+        Dim closer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler closer.Tick, AddressOf CloseDialogs
+        closer.Start()
+        ready.Set()
+        Application.Run()
+    End Sub
+
+    Private Sub CloseDialogs(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Dim n = f.GetType().Name
+            If n = "MessageBoxForm" OrElse n.Contains("InputBox") Then
+                Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                SyncLock Messages
+                    Messages.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
+                    f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                End SyncLock
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs the action on the forms' thread and passes on what it throws.</summary>
+    Public Sub Run(action As Action)
+        Dim err As Exception = Nothing
+        host.Invoke(Sub()
+                        Try
+                            action()
+                        Catch ex As Exception
+                            err = ex
+                        End Try
+                    End Sub)
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    Public Function Run(Of T)(f As Func(Of T)) As T
+        Dim r As T
+        Run(Sub() r = f())
+        Return r
+    End Function
+
+    ''' <summary>Lets the forms' timers and events run until the condition holds or the time is up.</summary>
+    Public Function WaitFor(cond As Func(Of Boolean), Optional ms As Integer = 10000) As Boolean
+        Dim sw = Stopwatch.StartNew()
+        Do
+            If Run(cond) Then Return True
+            Thread.Sleep(50)
+        Loop While sw.ElapsedMilliseconds < ms
+        Return False
+    End Function
+
+    ''' <summary>Calls a form's own (private) event handler, as its control's event would.</summary>
+    Public Sub Handler(form As Object, name As String, Optional sender As Object = Nothing)
+        Dim m = form.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+        Run(Sub() m.Invoke(form, If(m.GetParameters().Length = 0, Nothing, New Object() {sender, EventArgs.Empty})))
+    End Sub
+
+    Public Function LastMessage() As String
+        SyncLock Messages
+            Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
+        End SyncLock
+    End Function
+End Module
