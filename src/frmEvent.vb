@@ -80,10 +80,6 @@ Friend Class frmEvent
 		Dim intDays As Short
 		Dim strDates As String
 
-		If blnNew And intRecCount >= 1000 Then
-			MsgBox("Too many Events!")
-			Exit Sub
-		End If
 		If cmbTask.Text = "" Or Not IsSchedule(IIf(cmbTarget.Enabled, cmbTarget.Text, cmbSchedule.Text)) Then
 			MsgBox("Select a task and a schedule (number 1 to 15, ""-"", name)!")
 			Exit Sub

@@ -226,10 +226,10 @@ Namespace AxMSHierarchicalFlexGridLib
             For c As Integer = 0 To colCount - 1
                 total += ColPixels(c)
             Next
-            Dim needV As Boolean = texts.Count * rh > ClientSize.Height
-            Dim needH As Boolean = total > ClientSize.Width - If(needV, vBar.Width, 0)
+            Dim needV As Boolean = texts.Count > 1 AndAlso texts.Count * rh > ClientSize.Height
+            Dim needH As Boolean = colCount > 1 AndAlso total > ClientSize.Width - If(needV, vBar.Width, 0)
             Dim dataHeight As Integer = ClientSize.Height - If(needH, hBar.Height, 0)
-            needV = texts.Count * rh > dataHeight
+            needV = texts.Count > 1 AndAlso texts.Count * rh > dataHeight
             Dim pageRows As Integer = Math.Max(1, dataHeight \ rh - 1)
             Dim lastTop As Integer = Math.Max(1, texts.Count - pageRows)
             Dim newTop As Integer = Math.Min(topRow, lastTop)
@@ -262,14 +262,18 @@ Namespace AxMSHierarchicalFlexGridLib
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim g As Graphics = e.Graphics
             Dim rh As Integer = RowHeight()
-            g.Clear(SystemColors.AppWorkspace)
+            Dim area As New Rectangle(0, 0, ClientSize.Width - If(vBar.Visible, vBar.Width, 0),
+                                      ClientSize.Height - If(hBar.Visible, hBar.Height, 0))
+            g.Clear(SystemColors.Control)
+            g.SetClip(area)
+            g.FillRectangle(SystemBrushes.AppWorkspace, area)
             Dim y As Integer = 0
             Using linePen As New Pen(SystemColors.ControlDark)
                 For Each r As Integer In Shown(topRow, texts.Count)
-                    If y >= ClientSize.Height Then Exit For
+                    If y >= area.Height Then Exit For
                     Dim x As Integer = 0
                     For Each c As Integer In Shown(leftCol, colCount)
-                        If x >= ClientSize.Width Then Exit For
+                        If x >= area.Width Then Exit For
                         Dim w As Integer = ColPixels(c)
                         If w = 0 Then Continue For
                         Dim cell As New Rectangle(x, y, w, rh)

@@ -11,21 +11,32 @@ Public Module UI
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Private host As Control
+
+    ''' <summary>The program's default form instances (those of the forms' thread).</summary>
+    Friend ReadOnly Property Forms As Global.CTG2.My.MyProject.MyForms
+        Get
+            Return Global.CTG2.My.MyProject.Forms
+        End Get
+    End Property
     Private ReadOnly ready As New ManualResetEvent(False)
 
-    Sub New()
-        Dim t As New Thread(AddressOf Loop1) With {.IsBackground = True}
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        ready.WaitOne()
+    Private Sub Start()
+        SyncLock ready
+            If host IsNot Nothing Then Return
+            Dim t As New Thread(AddressOf Loop1) With {.IsBackground = True}
+            t.SetApartmentState(ApartmentState.STA)
+            t.Start()
+            ready.WaitOne()
+        End SyncLock
     End Sub
 
     Private Sub Loop1()
-        host = New Control
-        host.CreateControl()
+        Dim c As New Control
+        c.CreateControl()
         Dim closer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler closer.Tick, AddressOf CloseDialogs
         closer.Start()
+        host = c
         ready.Set()
         Application.Run()
     End Sub
@@ -46,6 +57,7 @@ Public Module UI
     ''' <summary>Runs the action on the forms' thread and passes on what it throws.</summary>
     Public Sub Run(action As Action)
         Dim err As Exception = Nothing
+        Start()
         host.Invoke(Sub()
                         Try
                             action()

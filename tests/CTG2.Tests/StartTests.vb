@@ -1,0 +1,27 @@
+Imports CTG2
+
+Public Class StartTests
+    ''' <summary>A settings folder as the installer leaves it, with the given ctg2a.sys lines.</summary>
+    Public Shared Function Settings(ParamArray sys As String()) As String
+        Dim root = Path.Combine(Path.GetTempPath(), "ctg2-" & Guid.NewGuid().ToString("N"), "ProgramData")
+        Dim dir = Path.Combine(root, "Zenvizo", "Ctg-2")
+        Directory.CreateDirectory(dir)
+        Dim samples = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "..", "src", "Samples")
+        For Each f In Directory.GetFiles(samples, "*.dat")
+            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+        Next
+        If sys.Length > 0 Then File.WriteAllText(Path.Combine(dir, "ctg2a.sys"), String.Join(vbCrLf, sys) & vbCrLf)
+        Environment.SetEnvironmentVariable("ALLUSERSPROFILE", root)
+        Environment.SetEnvironmentVariable("CTG2_UPDATE_URL", "http://127.0.0.1:1/")
+        Return dir
+    End Function
+
+    <Fact>
+    Public Sub SignOnReadsSettingsAndOpensMainWindow()
+        Dim dir = Settings("<TIMEOUT>250", "<NICMAC>NotSet", "", "80", "9761", "")
+        UI.Run(Sub() Forms.frmSignOn.Show())
+        Assert.True(UI.WaitFor(Function() Forms.frmMain1.Visible, 15000))
+        Assert.Equal(dir.Replace("/", "\").Length, strSystemPath.Length)
+        Assert.Equal(250, TIMEOUTsetting)
+    End Sub
+End Class
