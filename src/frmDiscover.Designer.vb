@@ -90,9 +90,10 @@ Partial Class frmDiscover
 		Me.cmdNetworkCard.Size = New System.Drawing.Size(100, 25)
 		Me.cmdNetworkCard.TabIndex = 5
 		Me.cmdNetworkCard.Text = "Network Card"
-		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-		Me.ClientSize = New System.Drawing.Size(354, 164)
+		' Height left over: Mono takes the caption's height from a form without a control box.
+		Me.ClientSize = New System.Drawing.Size(354, 192)
 		Me.Controls.Add(Me.lblMAC)
 		Me.Controls.Add(Me.txtMAC)
 		Me.Controls.Add(Me.lblHTTPPort)
@@ -104,6 +105,7 @@ Partial Class frmDiscover
 		Me.Controls.Add(Me.cmdOffline)
 		Me.Controls.Add(Me.cmdNetworkCard)
 		Me.ControlBox = False
+		Me.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
 		Me.Name = "frmDiscover"
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -122,7 +122,7 @@ Partial Class frmNetworkSettings
 		Me.cmdClose.Size = New System.Drawing.Size(75, 25)
 		Me.cmdClose.TabIndex = 8
 		Me.cmdClose.Text = "Close"
-		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.ClientSize = New System.Drawing.Size(292, 273)
 		Me.Controls.Add(Me.lblHost)
@@ -141,6 +141,7 @@ Partial Class frmNetworkSettings
 		Me.Controls.Add(Me.lblStatus)
 		Me.Controls.Add(Me.cmdApply)
 		Me.Controls.Add(Me.cmdClose)
+		Me.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
 		Me.MaximizeBox = False
 		Me.Name = "frmNetworkSettings"

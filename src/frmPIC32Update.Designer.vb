@@ -55,7 +55,7 @@ Partial Class frmPIC32Update
 		Me.cmdClose.Size = New System.Drawing.Size(75, 25)
 		Me.cmdClose.TabIndex = 1
 		Me.cmdClose.Text = "Close"
-		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.ClientSize = New System.Drawing.Size(354, 135)
 		Me.Controls.Add(Me.lblUnit)
@@ -63,6 +63,7 @@ Partial Class frmPIC32Update
 		Me.Controls.Add(Me.lblStatus)
 		Me.Controls.Add(Me.cmdUpdate)
 		Me.Controls.Add(Me.cmdClose)
+		Me.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
 		Me.MaximizeBox = False
 		Me.Name = "frmPIC32Update"
