@@ -198,7 +198,7 @@ ErrorOpen:
         lblStatus.Text = "Comm error!"
     End Sub
 
-    Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
+    Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click, mnuFileClose.Click
         frmMain1.Show()
         ' Toggling TopMost brings the main form to the front without leaving it always on top.
         frmMain1.TopMost = True
@@ -209,7 +209,7 @@ ErrorOpen:
     ''' <summary>
     ''' End stops the process at once, so FormClosing handlers of open forms do not run.
     ''' </summary>
-    Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
+    Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click, mnuFileExit.Click
         'Exit the application
         End
     End Sub
@@ -250,6 +250,52 @@ ErrorOpen:
             lblStatus.Text = "Communication Error!"
         End If
         Timer1.Interval = 500
+        AllOn()
+    End Sub
+
+    ''' <summary>
+    ''' Reads txtBlocks blocks of 64 bytes of external memory from the hex address in txtAddr and
+    ''' shows them as a hex dump of 16 bytes per line.
+    ''' </summary>
+    Private Sub cmdRead_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRead.Click
+        Dim intAddr As Integer, intCount As Integer, intByte As Integer, TWp As String = "", TxtLine As String
+
+        AllOff()
+        txtData.Text = ""
+        DiagMuxSet()
+        Timer1.Enabled = True
+        Do While Timer1.Enabled = True
+            System.Windows.Forms.Application.DoEvents()
+        Loop
+        If blnSwitchError Then
+            blnSwitchError = False
+            AllOn()
+            Exit Sub
+        End If
+        lblStatus.Text = "Reading Main External EE - - -"
+        For intCount = 0 To Val(txtBlocks.Text) - 1
+            intAddr = (Convert(txtAddr.Text) + 64 * intCount) And &HFFFF
+            frmMain1.SaxComm.InputLen = 67
+            frmMain1.SaxComm.InTimeOut = 2000
+            ' 183 is 169+1+13, the fixed bytes of the frame.
+            frmMain1.SaxComm.OutputArray = New Byte() {169, 1, intAddr Mod 256, intAddr \ 256, (256 - (183 + intAddr Mod 256 + intAddr \ 256) Mod 256) Mod 256, 13}
+            strData = frmMain1.SaxComm.Input
+            If VB.Left(strData, 1) <> "Y" OrElse CheckSum(strData) Then
+                AllOn()
+                MsgBox("ERROR on External EE data")
+                lblStatus.Text = "Error!"
+                Exit Sub
+            End If
+            TWp = TWp & Mid(strData, 2, 64)
+        Next intCount
+        For intCount = 0 To Len(TWp) \ 16 - 1
+            TxtLine = Hex((Convert(txtAddr.Text) + 16 * intCount) And &HFFFF).PadLeft(4, "0"c) & ": "
+            For intByte = 0 To 15
+                TxtLine = TxtLine & Hex(AscW(TWp(16 * intCount + intByte))).PadLeft(2, "0"c) & If(intByte = 7, "   ", " ")
+            Next intByte
+            txtData.Text = txtData.Text & TxtLine & vbNewLine
+        Next intCount
+        lblStatus.Text = "Done!"
         AllOn()
     End Sub
 
@@ -504,6 +550,19 @@ ErrorOpen:
             lblStatus.Text = "Done!"
         End If
 
+        AllOn()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the calibration lists with the texts DisplayAnalog/DisplayDigital select ("-n" and
+    ''' "+n", analog 0-127, digital 0-31), shows the added timeout while its box is still disabled so
+    ''' ctg2a.sys is not rewritten, then enables the screen.
+    ''' </summary>
+    Private Sub frmDiag_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Dim Signed = Function(intMax As Integer) Enumerable.Range(0, intMax + 1).Reverse().Select(Function(n) "-" & n).Concat(Enumerable.Range(0, intMax + 1).Select(Function(n) "+" & n)).ToArray()
+        cmbAnalog.Items.AddRange(Signed(127))
+        cmbDigital.Items.AddRange(Signed(31))
+        NumericUpDownAddedTimeout.Value = frmMain1.SaxComm.ExtraTimeoutDelay / 1000
         AllOn()
     End Sub
 

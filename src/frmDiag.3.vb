@@ -166,7 +166,7 @@ ErrHandler:
         AllOn()
 	End Sub
 	
-	Public Sub mnuToolsClearmemory_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuToolsClearmemory.Click
+	Public Sub mnuToolsClearmemory_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuToolsClearmemory.Click, cmdWrite.Click
         Dim i, intMD, intTemp As Integer
         Dim intChecksum, intZero As Short
         Dim bytCount As Byte

@@ -143,7 +143,9 @@ Partial Friend Class frmMain1
             FileClose(1)
             System.Windows.Forms.Application.DoEvents()
             ' This gives Everyone full control, and SetAccessRuleProtection(True, False) drops
-            ' inherited rules, so that single rule is the whole ACL.
+            ' inherited rules, so that single rule is the whole ACL. The file is written already: where
+            ' ACLs cannot be set (Mono), the save still counts, as in Save As.
+            On Error Resume Next
             If IsAdmin And strFilePath <> "" Then
                 'Grant everyone full control to allow saves
                 Dim FileName = strFilePath
@@ -204,6 +206,49 @@ ErrorHandler:
         Return ""
 
     End Function
+
+    ''' <summary>
+    ''' Upload: saves the file, then writes the events from external address 0, four 16-byte
+    ''' records (RecordToRaw) per 64-byte block and an all-zero record after the last, as the
+    ''' Download reads them, then the schedule table.
+    ''' </summary>
+    Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
+        Dim bytRaw As New List(Of Byte), intBlocks As Integer, intCount As Integer, strError As String = ""
+        ' Sets the checksum byte so that the whole frame sums to 0 mod 256, sends it, returns the reply.
+        Dim Send = Function(bytFrame As Byte()) As String
+                       bytFrame(bytFrame.Length - 2) = (256 - bytFrame.Sum(Function(b) CInt(b)) Mod 256) Mod 256
+                       SaxComm.InputLen = 2
+                       SaxComm.InTimeOut = 2000
+                       SaxComm.OutputArray = bytFrame
+                       Return SaxComm.Input
+                   End Function
+        SaveIt()
+        AllOff()
+        MuxSet("main")
+        Timer4.Enabled = True
+        Do While Timer4.Enabled
+            Application.DoEvents()
+        Loop
+        StatusBar1.Items(1).Text = "Sending Records - - -"
+        For intCount = 0 To intRecCount - 1
+            bytRaw.AddRange(RecordToRaw(strRecords(intCount)))
+        Next
+        intBlocks = bytRaw.Count \ 64 + 1
+        bytRaw.AddRange(New Byte(intBlocks * 64 - bytRaw.Count - 1) {})
+        If Send(New Byte() {168, intBlocks, 0, 0, 0, 13}) <> "Q" & vbCr Then strError = "ERROR on Next"
+        For intCount = 0 To intBlocks - 1
+            If strError = "" AndAlso Send(New Byte() {172}.Concat(bytRaw.Skip(64 * intCount).Take(64)).Concat(New Byte() {0, 13}).ToArray()) <> If(intCount < intBlocks - 1, "Q", "S") & vbCr Then strError = "ERROR on Data"
+        Next
+        If strError = "" Then strError = SendSchedules()
+        If strError = "" Then
+            strUploaded = "ok"
+            StatusBar1.Items(1).Text = "CTG-2A is programmed!"
+        Else
+            StatusBar1.Items(1).Text = "Upload error!"
+            MsgBox(strError)
+        End If
+        AllOn()
+    End Sub
 
     ''' <summary>
     ''' Returns whichever of the two records comes first. Fields 1 and 2 must contain a "-", because

@@ -265,9 +265,9 @@ err_Renamed:
         Else
             strESN = Mid(strData, 2, 1)
             I = System.Text.Encoding.GetEncoding(28591).GetBytes(strESN)(0)
-            ' Derives mask, which is sent below as mask+1. With bit 0x20 set it is 31 minus the
-            ' low five bits; otherwise it is the low five bits plus 32. For example, 0x25 gives 26
-            ' and 0x05 gives 37. It is only computed when the reply starts with a backslash.
+            ' Derives mask from the trim register. With bit 0x20 set it is 31 minus the low five
+            ' bits; otherwise it is the low five bits plus 32. For example, 0x25 gives 26 and 0x05
+            ' gives 37. It is only computed when the reply starts with a backslash.
             mask = CShort(I And &H20S)
             If mask Then
                 mask = 31 - (I And &H1FS)
@@ -282,6 +282,7 @@ err_Renamed:
         strESN = GetDOW(DateTime.ParseExact(cmbMonth.Text & "/" & cmbDate.Text & "/" & cmbYear.Text, "MMMM/d/yyyy", MyCulture))
         If strESN <> txtDay.Text Then
             txtDay.Text = strESN
+            mask = Array.IndexOf(MyCulture.DateTimeFormat.DayNames, strESN) ' weekday register: mask + 1 = 1 (Sunday) .. 7
             ' read the EEPROM locations for Setting
             I = 168
             ' Same checksum rule, with mask+1 as the second byte. The result goes at index 4 of

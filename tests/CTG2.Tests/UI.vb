@@ -10,6 +10,8 @@ Imports System.Threading
 Public Module UI
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>Texts typed into the next InputBoxes (on Mono a plain Form with a TextBox).</summary>
+    Public ReadOnly Typed As New Queue(Of String)
     Private host As Control
 
     ''' <summary>The program's default form instances (those of the forms' thread).</summary>
@@ -44,10 +46,12 @@ Public Module UI
     Private Sub CloseDialogs(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             Dim n = f.GetType().Name
-            If n = "MessageBoxForm" OrElse n.Contains("InputBox") Then
+            If n = "MessageBoxForm" OrElse n.Contains("InputBox") OrElse f.GetType() Is GetType(Form) Then
                 Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 SyncLock Messages
                     Messages.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
+                    Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                    If box IsNot Nothing AndAlso Typed.Count > 0 Then box.Text = Typed.Dequeue()
                     f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
                 End SyncLock
             End If
