@@ -446,6 +446,8 @@ Err_Renamed:
 
         ' For an administrator, the file's access list is replaced by a single Everyone
         ' full-control rule. SetAccessRuleProtection(True, False) also drops the inherited rules.
+        ' Where ACLs cannot be set (Mono), the saved list stays "Done!".
+        On Error Resume Next
         If IsAdmin And strFilePath <> "" Then
             Dim fi As New IO.FileInfo(strFilename)
 

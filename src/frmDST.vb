@@ -82,7 +82,8 @@ Friend Class frmDST
             StatusBar1.Items(1).Text = "Data file is saved"
             strSaved = "saved"
 
-            'give everybody permission
+            'give everybody permission; where ACLs cannot be set (Mono), the save still counts
+            On Error Resume Next
             If IsAdmin And strFilePath <> "" Then
                 Dim fi As IO.FileInfo = New IO.FileInfo(strFilePath)
                 Dim fileAcl As New System.Security.AccessControl.FileSecurity

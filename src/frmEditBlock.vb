@@ -65,16 +65,16 @@ Friend Class frmEditBlock
 			For j = 1 To 16
 				frmMain1.fgrData.Col = j
 				frmMain1.fgrData.Text = ""
-				' &H80000005 is the OLE system window colour, which removes the selection
-				' highlight.
-				frmMain1.fgrData.CellBackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				' The system window colour removes the selection highlight (Mono's FromOle reads the
+				' code's OLE &H80000005 as RGB 5, 0, 0).
+				frmMain1.fgrData.CellBackColor = System.Drawing.SystemColors.Window
 			Next 
 		Next 
 		
 		' Keep the cellcolour the same
 		frmMain1.fgrData.Row = i + 1
 		frmMain1.fgrData.Col = 1
-		frmMain1.fgrData.CellBackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+		frmMain1.fgrData.CellBackColor = System.Drawing.SystemColors.Window
 		
 		ActualRows = (intLastRowChangedEnd - intLastRowChanged) + 1
 		
@@ -97,7 +97,7 @@ Friend Class frmEditBlock
 				For j = 1 To 16
 					frmMain1.fgrData.Col = j
 					frmMain1.fgrData.Text = ""
-					frmMain1.fgrData.CellBackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+					frmMain1.fgrData.CellBackColor = System.Drawing.SystemColors.Window
 				Next 
 			End If
 		Next 
@@ -138,7 +138,7 @@ Friend Class frmEditBlock
 			For j = 1 To 16
 				frmMain1.fgrData.Col = j
 				frmMain1.fgrData.Text = ""
-				frmMain1.fgrData.CellBackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				frmMain1.fgrData.CellBackColor = System.Drawing.SystemColors.Window
 			Next 
 		Next 
 		
@@ -161,7 +161,7 @@ Friend Class frmEditBlock
 				For j = 1 To 16
 					frmMain1.fgrData.Col = j
 					frmMain1.fgrData.Text = ""
-					frmMain1.fgrData.CellBackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+					frmMain1.fgrData.CellBackColor = System.Drawing.SystemColors.Window
 				Next 
 			End If
 		Next 
@@ -214,7 +214,7 @@ Friend Class frmEditBlock
 			frmMain1.fgrData.Col = 1
 			For i = intLastRowChanged To intRecCount - 1
 				frmMain1.fgrData.Row = i
-				frmMain1.fgrData.CellBackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				frmMain1.fgrData.CellBackColor = System.Drawing.SystemColors.Window
 			Next 
 			
 			' Add strRecordCopy rows
@@ -282,7 +282,7 @@ Friend Class frmEditBlock
 		frmMain1.fgrData.Col = 1
 		For i = intLastRowChanged To intRecCount
 			frmMain1.fgrData.Row = i
-			frmMain1.fgrData.CellBackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+			frmMain1.fgrData.CellBackColor = System.Drawing.SystemColors.Window
 		Next 
 		' A selection below the last record appends the clipboard at the end.
 		If intLastRowChanged > intRecCount Then

@@ -225,6 +225,8 @@ Friend Class frmNew
 			
 			bolReadOnly = False
 
+			' The file is written: where ACLs cannot be set (Mono), the form still closes.
+			On Error Resume Next
 			If IsAdmin Then
 				Dim FileInfo As New FileInfo(strFilePath)
 				Dim FileSecurity As New System.Security.AccessControl.FileSecurity

@@ -455,6 +455,8 @@ err_Renamed:
             FileClose(2)
             StatusBar1.Items(1).Text = strShortFileName & " is saved"
             strSaved = "saved"
+            ' The file is written: where ACLs cannot be set (Mono), the save still counts.
+            On Error Resume Next
             If (IsAdmin = True) And (strFilePath <> "") Then
                 ' Replaces the file's access list with a single rule giving the Users group full
                 ' control. SetAccessRuleProtection(True, False) drops inherited rules rather than
