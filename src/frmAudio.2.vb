@@ -383,12 +383,12 @@ Partial Friend Class frmAudio
         txtMsg(i).Text = ""
         txtRate(i).Text = ""
         txtVol(i).Text = ""
-        txtVol(i).BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+        txtVol(i).BackColor = SystemColors.Window
         shpFill2(i).Value = 0
         shpFill2(i).ForeColor = SetColor(i)
     End Sub
     Private Sub EraseSlot(ByVal i As Short)
-        ' TODO: send the unit's erase command for slot i (joined with the unit routines in modDeclarations.2.vb).
+        If AudioCommand(New Byte() {88, i, 13}) <> "S" & vbCr Then StatusBar1.Items.Item(1).Text = "Erase error!"
     End Sub
     Private Sub UpdateTasks(ByRef strFullPath As String)
         Dim I As Short
@@ -422,7 +422,7 @@ Partial Friend Class frmAudio
             End If
         Next I
     End Sub
-    Sub mnuHelpTP_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuHelpTP_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ProductManualToolStripMenuItem.Click
         ' Any error from starting the manual, including a missing file, shows the message
         ' instead.
         On Error GoTo NoManual
@@ -432,7 +432,7 @@ NoManual:
         MsgBox("Product Manual Not Available!")
     End Sub
 
-    Private Sub TimerScreenCapture_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerScreenCapture_Tick(sender As Object, e As EventArgs) Handles TimerScreenCapture.Tick
         TimerScreenCapture.Enabled = False
     End Sub
 End Class

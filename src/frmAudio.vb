@@ -74,7 +74,7 @@ Partial Friend Class frmAudio
             strUnitDirectories(I) = ""
             strWaveFiles(I) = ""
             txtVol(I).Text = ""
-            txtVol(I).BackColor = ColorTranslator.FromOle(&H80000005)
+            txtVol(I).BackColor = SystemColors.Window
             shpFill2(I).Value = 0
             shpFill2(I).ForeColor = SetColor(I)
         Next I
@@ -565,7 +565,7 @@ ErrSection:
                     ' Only locations whose volume box is red are applied. The box is set back to
                     ' the default colour used when the directory loads.
                     If txtVol(J).BackColor = Color.Red Then
-                        txtVol(J).BackColor = ColorTranslator.FromOle(&H80000005)
+                        txtVol(J).BackColor = SystemColors.Window
                         If txtMsg(J).Text <> "" Then
                             'First, find all wave files with the same name:
                             If J = 0 Then

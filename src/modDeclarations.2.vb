@@ -12,7 +12,7 @@ Partial Module modDeclarations
     Private ReadOnly TimeBases As String() = {"Internal Clock", "AC Line 60Hz", "AC Line 50Hz"}
     Private ReadOnly ZoneNames As String() = {"Atlantic", "Eastern", "Central", "Mountain", "Pacific", "Alaskan", "Hawaii-Aleutian"}
 
-    Private Function UnitAsk(ByVal request As Byte(), ByVal replyLength As Integer, Optional ByVal timeout As Integer = 2000) As String
+    Public Function UnitAsk(ByVal request As Byte(), ByVal replyLength As Integer, Optional ByVal timeout As Integer = 2000) As String
         frmMain1.SaxComm.InputLen = replyLength
         frmMain1.SaxComm.InTimeOut = timeout
         frmMain1.SaxComm.OutputArray = request
