@@ -6,7 +6,7 @@ Public Class StartTests
         Dim root = Path.Combine(Path.GetTempPath(), "ctg2-" & Guid.NewGuid().ToString("N"), "ProgramData")
         Dim dir = Path.Combine(root, "Zenvizo", "Ctg-2")
         Directory.CreateDirectory(dir)
-        Dim samples = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "..", "src", "Samples")
+        Dim samples = Path.Combine(Path.GetDirectoryName(GetType(StartTests).Assembly.Location), "..", "..", "..", "..", "..", "src", "Samples")
         For Each f In Directory.GetFiles(samples, "*.dat")
             File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
         Next
