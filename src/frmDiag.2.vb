@@ -275,11 +275,7 @@ ErrorOpen:
         lblStatus.Text = "Reading Main External EE - - -"
         For intCount = 0 To Val(txtBlocks.Text) - 1
             intAddr = (Convert(txtAddr.Text) + 64 * intCount) And &HFFFF
-            frmMain1.SaxComm.InputLen = 67
-            frmMain1.SaxComm.InTimeOut = 2000
-            ' 183 is 169+1+13, the fixed bytes of the frame.
-            frmMain1.SaxComm.OutputArray = New Byte() {169, 1, intAddr Mod 256, intAddr \ 256, (256 - (183 + intAddr Mod 256 + intAddr \ 256) Mod 256) Mod 256, 13}
-            strData = frmMain1.SaxComm.Input
+            strData = UnitAsk(Frame(169, 1, intAddr Mod 256, intAddr \ 256), 67)
             If VB.Left(strData, 1) <> "Y" OrElse CheckSum(strData) Then
                 AllOn()
                 MsgBox("ERROR on External EE data")

@@ -329,7 +329,7 @@ Partial Friend Class frmDiag
 
 #End Region
 
-#Region "Hex and checksum"
+#Region "Hex"
 
     ''' <summary>
     ''' The value of hex text such as "1F" or "0120"; 0 when the text is not hex.
@@ -340,17 +340,6 @@ Partial Friend Class frmDiag
 
     Private Function StringNumber(ByVal hex2 As String) As Integer
         Return Convert(hex2)
-    End Function
-
-    ''' <summary>
-    ''' True when the reply is bad: its bytes, the final CR included, do not sum to 0 mod 256.
-    ''' </summary>
-    Private Function CheckSum(ByVal reply As String) As Boolean
-        Dim intSum As Integer
-        For Each b As Byte In Encoding.GetEncoding(28591).GetBytes(reply)
-            intSum = intSum + b
-        Next
-        Return (intSum Mod 256) <> 0
     End Function
 
 #End Region

@@ -214,14 +214,6 @@ ErrorHandler:
     ''' </summary>
     Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
         Dim bytRaw As New List(Of Byte), intBlocks As Integer, intCount As Integer, strError As String = ""
-        ' Sets the checksum byte so that the whole frame sums to 0 mod 256, sends it, returns the reply.
-        Dim Send = Function(bytFrame As Byte()) As String
-                       bytFrame(bytFrame.Length - 2) = (256 - bytFrame.Sum(Function(b) CInt(b)) Mod 256) Mod 256
-                       SaxComm.InputLen = 2
-                       SaxComm.InTimeOut = 2000
-                       SaxComm.OutputArray = bytFrame
-                       Return SaxComm.Input
-                   End Function
         SaveIt()
         AllOff()
         MuxSet("main")
@@ -235,9 +227,9 @@ ErrorHandler:
         Next
         intBlocks = bytRaw.Count \ 64 + 1
         bytRaw.AddRange(New Byte(intBlocks * 64 - bytRaw.Count - 1) {})
-        If Send(New Byte() {168, intBlocks, 0, 0, 0, 13}) <> "Q" & vbCr Then strError = "ERROR on Next"
+        If UnitAsk(Frame(168, intBlocks, 0, 0), 2) <> "Q" & vbCr Then strError = "ERROR on Next"
         For intCount = 0 To intBlocks - 1
-            If strError = "" AndAlso Send(New Byte() {172}.Concat(bytRaw.Skip(64 * intCount).Take(64)).Concat(New Byte() {0, 13}).ToArray()) <> If(intCount < intBlocks - 1, "Q", "S") & vbCr Then strError = "ERROR on Data"
+            If strError = "" AndAlso UnitAsk(Frame(New Byte() {172}.Concat(bytRaw.Skip(64 * intCount).Take(64)).ToArray()), 2) <> If(intCount < intBlocks - 1, "Q", "S") & vbCr Then strError = "ERROR on Data"
         Next
         If strError = "" Then strError = SendSchedules()
         If strError = "" Then

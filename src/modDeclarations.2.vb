@@ -19,9 +19,14 @@ Partial Module modDeclarations
         Return frmMain1.SaxComm.Input
     End Function
 
-    ''' <summary>{cmd, a, b, c, k, 13} with k making all six bytes sum to 0 mod 256.</summary>
-    Private Function Frame(ByVal cmd As Integer, ByVal a As Integer, ByVal b As Integer, ByVal c As Integer) As Byte()
-        Return New Byte() {cmd, a, b, c, (256 - (cmd + a + b + c + 13) Mod 256) Mod 256, 13}
+    ''' <summary>The body, then k and 13, with k making all the frame's bytes sum to 0 mod 256.</summary>
+    Public Function Frame(ByVal ParamArray body() As Byte) As Byte()
+        Return body.Concat({CByte((256 - (body.Sum(Function(b) CInt(b)) + 13) Mod 256) Mod 256), CByte(13)}).ToArray()
+    End Function
+
+    ''' <summary>True when the reply is bad: its bytes, the final CR included, do not sum to 0 mod 256.</summary>
+    Public Function CheckSum(ByVal reply As String) As Boolean
+        Return reply.Sum(Function(ch) AscW(ch)) Mod 256 <> 0
     End Function
 
     Public Sub MuxSet(ByVal target As String)
@@ -45,7 +50,7 @@ Partial Module modDeclarations
     ''' <summary>The byte at addr, or -1 (bit 3 set) when the reply is missing or garbled.</summary>
     Public Function EEread(ByVal addr As Short) As Short
         Dim reply As String = UnitAsk(Frame(171, 0, 0, addr), 4)
-        If Len(reply) <> 4 OrElse Left(reply, 1) <> "[" OrElse reply.Sum(Function(ch) AscW(ch)) Mod 256 <> 0 Then Return -1
+        If Len(reply) <> 4 OrElse Left(reply, 1) <> "[" OrElse CheckSum(reply) Then Return -1
         Return AscW(reply(1))
     End Function
 
