@@ -32,7 +32,7 @@ Friend Class frmEvent
 				cmbTarget.Items.Add(strSchedules(intCtr))
 			End If
 		Next intCtr
-		cmbTask.Items.AddRange(New Object() {"System Enable", "System Disable", "Aux Relay On", "Aux Relay Off", "Timed Aux Relay", "Time Sync", "Change Schedule"})
+		cmbTask.Items.AddRange(TaskNames)
 		For intCtr = 0 To 13
 			If strWaveFiles(intCtr) <> "" AndAlso Not cmbTask.Items.Contains(GetData(strWaveFiles(intCtr), 1)) Then cmbTask.Items.Add(GetData(strWaveFiles(intCtr), 1))
 		Next intCtr

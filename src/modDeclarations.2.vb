@@ -8,7 +8,7 @@ Imports System.Globalization
 ''' the 16-byte event record are written down at the top of stubs/Unit/StandInUnit.vb.
 ''' </summary>
 Partial Module modDeclarations
-    Private ReadOnly TaskNames As String() = {"System Enable", "System Disable", "Aux Relay On", "Aux Relay Off", "Timed Aux Relay", "Time Sync", "Change Schedule"}
+    Public ReadOnly TaskNames As String() = {"System Enable", "System Disable", "Aux Relay On", "Aux Relay Off", "Timed Aux Relay", "Time Sync", "Change Schedule"}
     Private ReadOnly TimeBases As String() = {"Internal Clock", "AC Line 60Hz", "AC Line 50Hz"}
     Private ReadOnly ZoneNames As String() = {"Atlantic", "Eastern", "Central", "Mountain", "Pacific", "Alaskan", "Hawaii-Aleutian"}
 
