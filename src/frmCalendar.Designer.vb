@@ -16,30 +16,17 @@
 	End Sub
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
-	Public WithEvents cmdPrevious As System.Windows.Forms.Button
 	Public WithEvents lblYear As System.Windows.Forms.Label
-	Public WithEvents cmdNext As System.Windows.Forms.Button
 	Public WithEvents lstDays As System.Windows.Forms.ListBox
 	Public WithEvents cmdClose As System.Windows.Forms.Button
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-		Me.cmdPrevious = New System.Windows.Forms.Button()
 		Me.lblYear = New System.Windows.Forms.Label()
-		Me.cmdNext = New System.Windows.Forms.Button()
 		Me.lstDays = New System.Windows.Forms.ListBox()
 		Me.cmdClose = New System.Windows.Forms.Button()
 		Me.SuspendLayout()
-		'
-		'cmdPrevious
-		'
-		Me.cmdPrevious.Location = New System.Drawing.Point(8, 8)
-		Me.cmdPrevious.Name = "cmdPrevious"
-		Me.cmdPrevious.Size = New System.Drawing.Size(33, 25)
-		Me.cmdPrevious.TabIndex = 0
-		Me.cmdPrevious.Text = "<"
-		Me.cmdPrevious.UseVisualStyleBackColor = True
 		'
 		'lblYear
 		'
@@ -49,15 +36,6 @@
 		Me.lblYear.Size = New System.Drawing.Size(249, 25)
 		Me.lblYear.TabIndex = 1
 		Me.lblYear.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-		'
-		'cmdNext
-		'
-		Me.cmdNext.Location = New System.Drawing.Point(304, 8)
-		Me.cmdNext.Name = "cmdNext"
-		Me.cmdNext.Size = New System.Drawing.Size(33, 25)
-		Me.cmdNext.TabIndex = 2
-		Me.cmdNext.Text = ">"
-		Me.cmdNext.UseVisualStyleBackColor = True
 		'
 		'lstDays
 		'
@@ -82,9 +60,7 @@
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.ClientSize = New System.Drawing.Size(345, 474)
-		Me.Controls.Add(Me.cmdPrevious)
 		Me.Controls.Add(Me.lblYear)
-		Me.Controls.Add(Me.cmdNext)
 		Me.Controls.Add(Me.lstDays)
 		Me.Controls.Add(Me.cmdClose)
 		Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

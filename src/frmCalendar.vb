@@ -38,6 +38,11 @@ Friend Class frmCalendar
 			For intCtr = 0 To intRecCount - 1
 				If GetData(strRecords(intCtr), 1) = "255-wild card" And GetData(strRecords(intCtr), 7) = "Change Schedule" And (CInt(Val(GetData(strRecords(intCtr), 5))) And (1 << datDay.DayOfWeek)) <> 0 Then
 					strPhrase = GetData(strRecords(intCtr), 3)
+					If strPhrase <> "" And GetData(strRecords(intCtr), 4) = "" Then
+						' A missing stop date ends the listing, as it ends the conflict check's review.
+						MsgBox("Event " & intCtr + 1 & " has no stop date!")
+						Exit Sub
+					End If
 					If strPhrase = "" OrElse (datDay >= Date.ParseExact(strPhrase, "M/d/yyyy", MyCulture) And datDay < Date.ParseExact(GetData(strRecords(intCtr), 4), "M/d/yyyy", MyCulture)) Then
 						strCurrent = GetData(strRecords(intCtr), 2)
 						Exit For
@@ -47,16 +52,6 @@ Friend Class frmCalendar
 			If datDay.Year = CInt(strCalendarYear) Then lstDays.Items.Add(datDay.ToString("ddd MM/dd/yyyy", MyCulture) & "  " & strCurrent)
 			datDay = datDay.AddDays(1)
 		Loop
-	End Sub
-
-	Private Sub cmdPrevious_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrevious.Click
-		strCalendarYear = CStr(CInt(strCalendarYear) - 1)
-		ShowYear()
-	End Sub
-
-	Private Sub cmdNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNext.Click
-		strCalendarYear = CStr(CInt(strCalendarYear) + 1)
-		ShowYear()
 	End Sub
 
 	Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click

@@ -165,6 +165,13 @@ Public Class MainFileTests
         Assert.Equal(365, days.Length)
         Assert.Equal({"Tue 11/24/2026  1-Regular", "Wed 11/25/2026  2-Early Release", "Thu 11/26/2026  1-Regular"}, days.Skip(327).Take(3))
         UI.Run(Sub() Forms.frmCalendar.Close())
+        Dim fields = strRecords(6).Split(CChar(vbTab))
+        fields(3) = ""
+        strRecords(6) = String.Join(vbTab, fields)
+        UI.Handler(m, "cmdSchedule_Click")
+        Assert.Equal("Event 7 has no stop date!", UI.LastMessage())
+        Assert.True(UI.Run(Function() Forms.frmCalendar.Visible))
+        UI.Run(Sub() Forms.frmCalendar.Close())
         strRecords(6) = strRecords(6).Replace("12:00 AM", "1:00 AM")
         UI.Handler(m, "cmdSchedule_Click")
         Assert.EndsWith("(see Event 7)", UI.LastMessage())
