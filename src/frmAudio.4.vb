@@ -36,7 +36,7 @@ Partial Friend Class frmAudio
             AllOff()
             Timer2.Enabled = True
         Else
-            NoConnect()
+            AllOn()
             ShowWaveFiles()
             LoadcmbMissing()
             ShowVolume()

@@ -69,6 +69,7 @@ Public Class AudioTests
         Dim f = Open("file")
         Assert.Equal({"32", "256", "Bell", "11k", "15", "Delete", "0"}, UI.Run(Function() {CStr(f.cmbVolume.Items.Count), CStr(f.cmbDelay(0).Items.Count), f.txtMsg(0).Text, f.txtRate(0).Text, f.txtVol(0).Text, f.cmdErase.Text, f.cmbDelay(0).Text}))
         Assert.True(UI.Run(Function() f.shpFill2(0) Is f.ProgressBar1 AndAlso f.shpFill2(13) Is f.ProgressBar14 AndAlso f.shpFill2(1).Maximum = 800 AndAlso f.shpFill2(0).Value = 40))
+        Assert.Equal({True, True, True, True, True, False, False}, UI.Run(Function() {f.optLoc(2).Enabled, f.txtMsg(2).Enabled, f.mnuFile.Enabled, f.mnuTools.Enabled, f.mnuHelp.Enabled, f.cmdDirectory.Enabled, f.cmdPlay.Enabled}))
         Done(f)
     End Sub
 
