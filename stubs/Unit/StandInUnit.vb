@@ -397,7 +397,11 @@ Public Class StandInUnit
         If Not path.StartsWith("/protect/") Then Return Page("404 Not Found", "Not found")
         Dim auth = Digest(method, head)
         If auth <> "ok" Then Return "HTTP/1.1 401 Unauthorized" & vbCrLf & "WWW-Authenticate: Digest realm=""MYVIKING"", nonce=""" & Nonce & """, stale=""" & If(auth = "stale", "true", "false") & """" & vbCrLf & "Content-Length: 12" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & "Unauthorized"
-        Dim f = body.Split("&"c).Where(Function(kv) kv.Contains("=")).ToDictionary(Function(kv) kv.Split("="c)(0), Function(kv) kv.Substring(kv.IndexOf("=") + 1))
+        ' A repeated key keeps its last value, so that any bytes (a firmware image) may be posted.
+        Dim f As New Dictionary(Of String, String)
+        For Each kv In body.Split("&"c).Where(Function(x) x.Contains("="))
+            f(kv.Split("="c)(0)) = kv.Substring(kv.IndexOf("=") + 1)
+        Next
         Select Case method & " " & path
             Case "GET /protect/Network.xml"
                 Return Page("200 OK", Xml(Network.SelectMany(Function(kv) {kv.Key, kv.Value}).ToArray()))

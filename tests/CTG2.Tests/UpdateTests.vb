@@ -82,7 +82,7 @@ Public Class UpdateTests
     <Fact>
     Public Sub FirmwareDownloadMovesUnitToNewVersion()
         Dim u = Unit.Connect()
-        Dim s = Serve("CTG2AFWver.txt", "V2.11" & vbCrLf & "fw.bin", "fw.bin", "V2.11" & vbCrLf & "image")
+        Dim s = Serve("CTG2AFWver.txt", "V2.11" & vbCrLf & "fw.bin", "fw.bin", "V2.11" & vbCrLf & ChrW(0) & "&a=1" & ChrW(200) & "&a=2" & ChrW(255))
         UI.Run(Sub() Forms.frmMain1.mnuToolsFirmwaredownload_Click(Nothing, EventArgs.Empty))
         Dim f = UI.Run(Function() Forms.frmPIC32Update)
         Assert.True(UI.WaitFor(Function() f.cmdUpdate.Enabled))
