@@ -19,9 +19,15 @@ Public Class StartTests
     <Fact>
     Public Sub SignOnReadsSettingsAndOpensMainWindow()
         Dim dir = Settings("<TIMEOUT>250", "<NICMAC>NotSet", "", "80", "9761", "")
+        Environment.SetEnvironmentVariable("CTG2_DISCOVERY", "127.0.0.1:1")
+        UI.Run(Sub() Forms.frmMain1 = Nothing) ' a main window not loaded yet, as at a real start
         UI.Run(Sub() Forms.frmSignOn.Show())
         Assert.True(UI.WaitFor(Function() Forms.frmMain1.Visible, 15000))
         Assert.Equal(dir.Replace("/", "\").Length, strSystemPath.Length)
         Assert.Equal(250, TIMEOUTsetting)
+        ' The start ends on the discovery screen. Its client holds UDP 30303 and its MAC box the
+        ' start's, so it is closed here: a later test would otherwise find it open and discover nothing.
+        Assert.True(UI.WaitFor(Function() Application.OpenForms.OfType(Of frmDiscover).Any()))
+        UI.Run(Sub() Forms.frmDiscover.Close())
     End Sub
 End Class
