@@ -38,12 +38,12 @@ Friend Class frmCalendar
 			For intCtr = 0 To intRecCount - 1
 				If GetData(strRecords(intCtr), 1) = "255-wild card" And GetData(strRecords(intCtr), 7) = "Change Schedule" And (CInt(Val(GetData(strRecords(intCtr), 5))) And (1 << datDay.DayOfWeek)) <> 0 Then
 					strPhrase = GetData(strRecords(intCtr), 3)
-					If strPhrase <> "" And GetData(strRecords(intCtr), 4) = "" Then
-						' A missing stop date ends the listing, as it ends the conflict check's review.
+					If strPhrase <> "" AndAlso GetData(strRecords(intCtr), 4) = "" AndAlso datDay >= Date.ParseExact(strPhrase, "M/d/yyyy", MyCulture) Then
+						' From its start date on, a missing stop date ends the listing, as it ends the conflict check's review.
 						MsgBox("Event " & intCtr + 1 & " has no stop date!")
 						Exit Sub
 					End If
-					If strPhrase = "" OrElse (datDay >= Date.ParseExact(strPhrase, "M/d/yyyy", MyCulture) And datDay < Date.ParseExact(GetData(strRecords(intCtr), 4), "M/d/yyyy", MyCulture)) Then
+					If strPhrase = "" OrElse (datDay >= Date.ParseExact(strPhrase, "M/d/yyyy", MyCulture) AndAlso datDay < Date.ParseExact(GetData(strRecords(intCtr), 4), "M/d/yyyy", MyCulture)) Then
 						strCurrent = GetData(strRecords(intCtr), 2)
 						Exit For
 					End If

@@ -170,7 +170,7 @@ Public Class MainFileTests
         strRecords(6) = String.Join(vbTab, fields)
         UI.Handler(m, "cmdSchedule_Click")
         Assert.Equal("Event 7 has no stop date!", UI.LastMessage())
-        Assert.True(UI.Run(Function() Forms.frmCalendar.Visible))
+        Assert.Equal("Tue 11/24/2026  1-Regular", UI.Run(Function() Forms.frmCalendar.lstDays.Items.Cast(Of String).Last()))
         UI.Run(Sub() Forms.frmCalendar.Close())
         strRecords(6) = strRecords(6).Replace("12:00 AM", "1:00 AM")
         UI.Handler(m, "cmdSchedule_Click")
