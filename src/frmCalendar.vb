@@ -39,7 +39,8 @@ Friend Class frmCalendar
 				If GetData(strRecords(intCtr), 1) = "255-wild card" And GetData(strRecords(intCtr), 7) = "Change Schedule" And (CInt(Val(GetData(strRecords(intCtr), 5))) And (1 << datDay.DayOfWeek)) <> 0 Then
 					strPhrase = GetData(strRecords(intCtr), 3)
 					If strPhrase <> "" AndAlso GetData(strRecords(intCtr), 4) = "" AndAlso datDay >= Date.ParseExact(strPhrase, "M/d/yyyy", MyCulture) Then
-						' From its start date on, a missing stop date ends the listing, as it ends the conflict check's review.
+						' From its start date on, a missing stop date ends the listing, as it ends the
+						' conflict check's review.
 						MsgBox("Event " & intCtr + 1 & " has no stop date!")
 						Exit Sub
 					End If

@@ -208,9 +208,9 @@ ErrorHandler:
     End Function
 
     ''' <summary>
-    ''' Upload: saves the file (with no file open, nothing is sent), then writes the events from external address 0, four 16-byte
+    ''' Upload: saves the file, then writes the events from external address 0, four 16-byte
     ''' records (RecordToRaw) per 64-byte block and an all-zero record after the last, as the
-    ''' Download reads them, then the schedule table.
+    ''' Download reads them, then the schedule table. With no file open, nothing is sent.
     ''' </summary>
     Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
         Dim bytRaw As New List(Of Byte), intBlocks As Integer, intCount As Integer, strError As String = ""
