@@ -28,11 +28,12 @@ Public Class UnitJobsTests
     <Fact>
     Public Sub UploadedEventsAreHeldByUnitAndDownloadShowsThem()
         Dim u = Prepare()
-        Dim held = u.ExtMem.Take(128).Concat(u.EE.Skip(119).Take(15)).ToArray()
+        Dim held = Function() u.ExtMem.Take(128).Concat(u.EE.Skip(119).Take(15)).ToArray()
+        Dim before = held()
         strFilePath = ""
         UI.Handler(Main(), "cmdSend_Click")
         Assert.Equal("Must create a new file or open an existing file!", UI.LastMessage())
-        Assert.Equal(held, u.ExtMem.Take(128).Concat(u.EE.Skip(119).Take(15)).ToArray())
+        Assert.Equal(before, held())
         strFilePath = Path.Combine(StartTests.Settings(), "u.dat")
         UI.Handler(Main(), "cmdSend_Click")
         Assert.Equal(New Byte() {1, 0, 0, 0, 0, 0, 62, 224, 1, 18, 255, 255, 255, 0, 0, 0}, u.ExtMem.Take(16).ToArray())
