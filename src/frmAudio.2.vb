@@ -66,6 +66,7 @@ Partial Friend Class frmAudio
         cmdAbort.Enabled = False
         cmdDirectory.Enabled = (strConnectStatus = "connected")
         cmdPlay.Enabled = cmdDirectory.Enabled
+        mnuToolsClear.Enabled = cmdDirectory.Enabled
         cmdErase.Enabled = True
         cmbDelay(0).Enabled = True
         cmdMain.Enabled = True

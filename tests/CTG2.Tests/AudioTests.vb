@@ -69,7 +69,7 @@ Public Class AudioTests
         Dim f = Open("file")
         Assert.Equal({"32", "256", "Bell", "11k", "15", "Delete", "0"}, UI.Run(Function() {CStr(f.cmbVolume.Items.Count), CStr(f.cmbDelay(0).Items.Count), f.txtMsg(0).Text, f.txtRate(0).Text, f.txtVol(0).Text, f.cmdErase.Text, f.cmbDelay(0).Text}))
         Assert.True(UI.Run(Function() f.shpFill2(0) Is f.ProgressBar1 AndAlso f.shpFill2(13) Is f.ProgressBar14 AndAlso f.shpFill2(1).Maximum = 800 AndAlso f.shpFill2(0).Value = 40))
-        Assert.Equal({True, True, True, True, True, False, False}, UI.Run(Function() {f.optLoc(2).Enabled, f.txtMsg(2).Enabled, f.mnuFile.Enabled, f.mnuTools.Enabled, f.mnuHelp.Enabled, f.cmdDirectory.Enabled, f.cmdPlay.Enabled}))
+        Assert.Equal({True, True, True, True, True, False, False, False}, UI.Run(Function() {f.optLoc(2).Enabled, f.txtMsg(2).Enabled, f.mnuFile.Enabled, f.mnuTools.Enabled, f.mnuHelp.Enabled, f.cmdDirectory.Enabled, f.cmdPlay.Enabled, f.mnuToolsClear.Enabled}))
         Done(f)
     End Sub
 
@@ -78,7 +78,7 @@ Public Class AudioTests
         Dim u = Unit.Connect()
         u.EE(246) = 7
         Dim f = Open("connected")
-        Assert.Equal({"Bell", "Chime", "22k", "3.5", "Erase"}, UI.Run(Function() {f.txtMsg(0).Text.Trim(), f.txtMsg(1).Text.Trim(), f.txtRate(1).Text, f.cmbDelay(0).Text, f.cmdErase.Text}))
+        Assert.Equal({"Bell", "Chime", "22k", "3.5", "Erase", "True"}, UI.Run(Function() {f.txtMsg(0).Text.Trim(), f.txtMsg(1).Text.Trim(), f.txtRate(1).Text, f.cmbDelay(0).Text, f.cmdErase.Text, CStr(f.mnuToolsClear.Enabled)}))
         Assert.Equal(0, UI.Messages.Count)
         Done(f, u)
     End Sub
