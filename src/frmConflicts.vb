@@ -444,22 +444,22 @@ Err_Renamed:
         FileClose(1)
         Me.lblStatus.Text = "Done!"
 
-        ' For an administrator, the file's access list is replaced by a single Everyone
-        ' full-control rule. SetAccessRuleProtection(True, False) also drops the inherited rules.
+        ' For an administrator, the Users group may also change the file; its own and inherited
+        ' rules stay.
         ' Where ACLs cannot be set (Mono), the saved list stays "Done!".
         On Error Resume Next
         If IsAdmin And strFilePath <> "" Then
             Dim fi As New IO.FileInfo(strFilename)
 
-            Dim fs As New System.Security.AccessControl.FileSecurity
+            Dim fs As System.Security.AccessControl.FileSecurity = fi.GetAccessControl()
             Dim id As New System.Security.Principal.SecurityIdentifier( _
-                System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
+                System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
 
             fs.AddAccessRule( _
                 New System.Security.AccessControl.FileSystemAccessRule( _
-                    id, System.Security.AccessControl.FileSystemRights.FullControl, _
+                    id, System.Security.AccessControl.FileSystemRights.Modify, _
                     System.Security.AccessControl.AccessControlType.Allow))
-            fs.SetAccessRuleProtection(True, False)
+            fs.SetAccessRuleProtection(False, True)
             fi.SetAccessControl(fs)
         End If
 

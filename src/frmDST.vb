@@ -82,15 +82,15 @@ Friend Class frmDST
             StatusBar1.Items(1).Text = "Data file is saved"
             strSaved = "saved"
 
-            'give everybody permission; where ACLs cannot be set (Mono), the save still counts
+            'let the Users group change the file too; where ACLs cannot be set (Mono), the save still counts
             On Error Resume Next
             If IsAdmin And strFilePath <> "" Then
                 Dim fi As IO.FileInfo = New IO.FileInfo(strFilePath)
-                Dim fileAcl As New System.Security.AccessControl.FileSecurity
-                Dim everyone As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
-                Dim fsar As System.Security.AccessControl.FileSystemAccessRule = New System.Security.AccessControl.FileSystemAccessRule(everyone, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow)
+                Dim fileAcl As System.Security.AccessControl.FileSecurity = fi.GetAccessControl()
+                Dim everyone As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+                Dim fsar As System.Security.AccessControl.FileSystemAccessRule = New System.Security.AccessControl.FileSystemAccessRule(everyone, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow)
                 fileAcl.AddAccessRule(fsar)
-                fileAcl.SetAccessRuleProtection(True, False)
+                fileAcl.SetAccessRuleProtection(False, True)
                 fi.SetAccessControl(fileAcl)
             End If
         End If

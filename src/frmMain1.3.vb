@@ -740,25 +740,24 @@ ErrHandler:
                 Dim file As System.IO.FileInfo
 
                 Try
-                    ' Only runs for an administrator. It replaces the whole ACL with one rule:
-                    ' Everyone (WorldSid) gets full control. SetAccessRuleProtection(True, False)
-                    ' drops inherited rules rather than copying them in. Any failure here is
-                    ' swallowed and the save still counts as done.
+                    ' Only runs for an administrator. It adds one rule: the Users group may change
+                    ' the file; its own and inherited rules stay. Any failure here is swallowed
+                    ' and the save still counts as done.
                     If IsAdmin And Not strFilePath = "" Then
 
                         file = New System.IO.FileInfo(strFilePath)
 
                         Dim fSecurity As System.Security.AccessControl.FileSecurity =
-                                        New System.Security.AccessControl.FileSecurity()
+                                        file.GetAccessControl()
 
                         Dim account As System.Security.Principal.SecurityIdentifier =
                                       New System.Security.Principal.SecurityIdentifier(
-                                          System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
+                                          System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
 
                         fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(account,
-                                                                                                       System.Security.AccessControl.FileSystemRights.FullControl,
+                                                                                                       System.Security.AccessControl.FileSystemRights.Modify,
                                                                                                        System.Security.AccessControl.AccessControlType.Allow))
-                        fSecurity.SetAccessRuleProtection(True, False)
+                        fSecurity.SetAccessRuleProtection(False, True)
                         file.SetAccessControl(fSecurity)
                     End If
                 Catch

@@ -142,18 +142,18 @@ Partial Friend Class frmMain1
             Loop
             FileClose(1)
             System.Windows.Forms.Application.DoEvents()
-            ' This gives Everyone full control, and SetAccessRuleProtection(True, False) drops
-            ' inherited rules, so that single rule is the whole ACL. The file is written already: where
+            ' This lets the Users group change the file; its own and inherited rules stay. The file
+            ' is written already: where
             ' ACLs cannot be set (Mono), the save still counts, as in Save As.
             On Error Resume Next
             If IsAdmin And strFilePath <> "" Then
-                'Grant everyone full control to allow saves
+                'Grant the Users group modify rights to allow saves
                 Dim FileName = strFilePath
                 Dim FileInfoObj = New FileInfo(FileName)
-                Dim FileSecurity = New FileSecurity()
-                Dim SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
-                FileSecurity.AddAccessRule(New FileSystemAccessRule(SecurityIdentifier, FileSystemRights.FullControl, AccessControlType.Allow))
-                FileSecurity.SetAccessRuleProtection(True, False)
+                Dim FileSecurity = FileInfoObj.GetAccessControl()
+                Dim SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.BuiltinUsersSid, Nothing)
+                FileSecurity.AddAccessRule(New FileSystemAccessRule(SecurityIdentifier, FileSystemRights.Modify, AccessControlType.Allow))
+                FileSecurity.SetAccessRuleProtection(False, True)
                 FileInfoObj.SetAccessControl(FileSecurity)
             End If
         Else

@@ -409,24 +409,26 @@ Open_data_files:
         Try
             If IsAdmin Then 'process as administrator
                 Dim fInfo As New IO.FileInfo(strSystemPath & "\Contoso High School.dat")
-                Dim fSecurity As System.Security.AccessControl.FileSecurity = New System.Security.AccessControl.FileSecurity()
+                Dim fSecurity As System.Security.AccessControl.FileSecurity = fInfo.GetAccessControl()
                 ' Add the FileSystemAccessRule to the security settings. 
-                Dim everyoneSID As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
-                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+                Dim everyoneSID As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
                 'Set the new access settings.
-                fSecurity.SetAccessRuleProtection(True, False)
+                fSecurity.SetAccessRuleProtection(False, True)
                 fInfo.SetAccessControl(fSecurity)
 
                 fInfo = New IO.FileInfo(strSystemPath & "\ctg2a.sys")
-                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+                fSecurity = fInfo.GetAccessControl()
+                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
                 'Set the new access settings.
-                fSecurity.SetAccessRuleProtection(True, False)
+                fSecurity.SetAccessRuleProtection(False, True)
                 fInfo.SetAccessControl(fSecurity)
 
                 fInfo = New IO.FileInfo(strSystemPath & "\Contoso Business.dat")
-                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+                fSecurity = fInfo.GetAccessControl()
+                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
                 'Set the new access settings.
-                fSecurity.SetAccessRuleProtection(True, False)
+                fSecurity.SetAccessRuleProtection(False, True)
                 fInfo.SetAccessControl(fSecurity)
 
             End If

@@ -229,15 +229,13 @@ Friend Class frmNew
 			On Error Resume Next
 			If IsAdmin Then
 				Dim FileInfo As New FileInfo(strFilePath)
-				Dim FileSecurity As New System.Security.AccessControl.FileSecurity
+				Dim FileSecurity As System.Security.AccessControl.FileSecurity = FileInfo.GetAccessControl()
 				
-                Dim everyone As New System.Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.WorldSid, Nothing)
-                ' When running as admin, the new file gets a single rule giving Everyone full
-                ' control.
-                FileSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyone, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
-                ' Setting protection with False drops the inherited rules, so the file keeps only
-                ' the rule added above.
-                FileSecurity.SetAccessRuleProtection(True, False)
+                Dim everyone As New System.Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+                ' When running as admin, the Users group may also change the new file.
+                FileSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyone, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                ' The inherited rules stay.
+                FileSecurity.SetAccessRuleProtection(False, True)
 				
                 FileInfo.SetAccessControl(FileSecurity)
                 

@@ -150,22 +150,24 @@ Friend Class frmQuickStart
             'Added Admin Check
             If IsAdmin Then
                 Dim FileInfo As New System.IO.FileInfo(strSystemPath & "\Contoso High School.dat")
-                Dim FileAcl As New System.Security.AccessControl.FileSecurity()
+                Dim FileAcl As System.Security.AccessControl.FileSecurity = FileInfo.GetAccessControl()
 
                 Dim NTAccountId As System.Security.Principal.SecurityIdentifier
-                NTAccountId = New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
+                NTAccountId = New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
 
-                FileAcl.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(NTAccountId, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
-                FileAcl.SetAccessRuleProtection(True, False)
+                FileAcl.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(NTAccountId, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                FileAcl.SetAccessRuleProtection(False, True)
 
                 FileInfo.SetAccessControl(FileAcl)
                 FileInfo = New System.IO.FileInfo(strSystemPath & "\ctg2a.sys")
-                FileAcl.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(NTAccountId, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
-                FileAcl.SetAccessRuleProtection(True, False)
+                FileAcl = FileInfo.GetAccessControl()
+                FileAcl.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(NTAccountId, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                FileAcl.SetAccessRuleProtection(False, True)
                 FileInfo.SetAccessControl(FileAcl)
                 FileInfo = New System.IO.FileInfo(strSystemPath & "\Contoso Business.dat")
-                FileAcl.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(NTAccountId, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
-                FileAcl.SetAccessRuleProtection(True, False)
+                FileAcl = FileInfo.GetAccessControl()
+                FileAcl.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(NTAccountId, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                FileAcl.SetAccessRuleProtection(False, True)
                 FileInfo.SetAccessControl(FileAcl)
             End If
         Catch ex As Exception

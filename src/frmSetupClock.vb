@@ -458,17 +458,16 @@ err_Renamed:
             ' The file is written: where ACLs cannot be set (Mono), the save still counts.
             On Error Resume Next
             If (IsAdmin = True) And (strFilePath <> "") Then
-                ' Replaces the file's access list with a single rule giving the Users group full
-                ' control. SetAccessRuleProtection(True, False) drops inherited rules rather than
-                ' copying them. This only runs when the program is running as administrator.
+                ' Adds a rule letting the Users group change the file; its own and inherited rules
+                ' stay. This only runs when the program is running as administrator.
                 Dim DatInfo As New System.IO.FileInfo(strFilePath)
-                ' Create a new FileSecurity object.
+                ' Take the file's current access settings.
 
-                Dim DatSecurity As System.Security.AccessControl.FileSecurity = New System.Security.AccessControl.FileSecurity()
+                Dim DatSecurity As System.Security.AccessControl.FileSecurity = DatInfo.GetAccessControl()
                 ' Add the FileSystemAccessRule to the security settings. 
-                DatSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule("Users", System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
-                ' protect the rules from inheritance
-                DatSecurity.SetAccessRuleProtection(True, False)
+                DatSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule("Users", System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                ' keep the inherited rules
+                DatSecurity.SetAccessRuleProtection(False, True)
                 ' Set the new access settings.
                 DatInfo.SetAccessControl(DatSecurity)
             End If

@@ -225,10 +225,10 @@ Partial Friend Class frmSetupInputs
                 If IsAdmin = True And strFilePath <> "" Then
                     Dim fileInfo As New System.IO.FileInfo(strFilePath)
 
-                    Dim fileSecurity As New System.Security.AccessControl.FileSecurity
-                    Dim everyone As System.Security.Principal.SecurityIdentifier = New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
-                    fileSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyone, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
-                    fileSecurity.SetAccessRuleProtection(True, False)
+                    Dim fileSecurity As System.Security.AccessControl.FileSecurity = fileInfo.GetAccessControl()
+                    Dim everyone As System.Security.Principal.SecurityIdentifier = New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+                    fileSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyone, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                    fileSecurity.SetAccessRuleProtection(False, True)
 
                     fileInfo.SetAccessControl(fileSecurity)
                 End If
