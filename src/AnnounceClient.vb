@@ -93,7 +93,9 @@ Public Class AnnounceClient
             AnnounceTimer.Enabled = False
             ' Clearing each round drops instruments that stopped answering, so GetIPAddress
             ' returns Nothing until they reply again. Boot state is kept.
-            MAC_IP_Collection.Clear()
+            SyncLock MAC_IP_Collection
+                MAC_IP_Collection.Clear()
+            End SyncLock
             Dim buf As Byte() = Encoding.ASCII.GetBytes("Discovery: Who is out there?")
             GlobalUDP.UDPClient.Send(buf, buf.Length, New System.Net.IPEndPoint(System.Net.IPAddress.Parse(DiscoveryTarget(0)), CInt(DiscoveryTarget(1))))
             AnnounceTimer.Enabled = True
@@ -113,10 +115,12 @@ Public Class AnnounceClient
             Lock = True
             ' Remove comes before Add because NameValueCollection.Add appends to an existing key,
             ' and Get would then return both values joined by a comma.
-            MAC_IP_Collection.Remove(ReceiveSplit(3))
-            MAC_Name_Collection.Remove(ReceiveSplit(3))
-            MAC_IP_Collection.Add(ReceiveSplit(3), ReceiveSplit(0))
-            MAC_Name_Collection.Add(ReceiveSplit(3), ReceiveSplit(5))
+            SyncLock MAC_IP_Collection
+                MAC_IP_Collection.Remove(ReceiveSplit(3))
+                MAC_Name_Collection.Remove(ReceiveSplit(3))
+                MAC_IP_Collection.Add(ReceiveSplit(3), ReceiveSplit(0))
+                MAC_Name_Collection.Add(ReceiveSplit(3), ReceiveSplit(5))
+            End SyncLock
             Lock = False
         End If
     End Sub
@@ -125,10 +129,17 @@ Public Class AnnounceClient
     Public Sub ReceiveCallback(ByVal ar As IAsyncResult)
         Try
             Dim e As UdpState = ar.AsyncState
-            Dim receiveBytes As Byte() = e.UDPClient.EndReceive(ar, e.EP)
+            Dim receiveBytes As Byte() = Nothing
+            Try
+                receiveBytes = e.UDPClient.EndReceive(ar, e.EP)
+            Catch ex As SocketException
+                ' A socket error (such as a reset after an unreachable reply) ends only this
+                ' receive: listening goes on below.
+            End Try
             ' Receive is rearmed before parsing so that a bad packet, whose exception is swallowed
             ' below, does not end listening.
             e.UDPClient.BeginReceive(AddressOf ReceiveCallback, e)
+            If receiveBytes Is Nothing Then Exit Sub
             Dim receiveString As String = System.Text.Encoding.ASCII.GetString(receiveBytes)
             ' Line endings are normalised to LF so Split(Chr(10)) yields clean lines.
             receiveString = e.EP.Address.ToString & Chr(10) & receiveString.Replace(vbCrLf, Chr(10))
@@ -148,7 +159,9 @@ Public Class AnnounceClient
         Do While Lock
             Application.DoEvents()
         Loop
-        Return MAC_IP_Collection.Get(MAC_Address)
+        SyncLock MAC_IP_Collection
+            Return MAC_IP_Collection.Get(MAC_Address)
+        End SyncLock
     End Function
     ''' <summary>
     ''' Returns True only when the stored state line is exactly "BOOTING". Unknown addresses give
@@ -158,7 +171,10 @@ Public Class AnnounceClient
         Do While Lock
             Application.DoEvents()
         Loop
-        Dim WorkString As String = MAC_Name_Collection.Get(MAC_Address)
+        Dim WorkString As String
+        SyncLock MAC_IP_Collection
+            WorkString = MAC_Name_Collection.Get(MAC_Address)
+        End SyncLock
         If IsNothing(WorkString) Then
             Return False
         Else

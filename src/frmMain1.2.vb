@@ -47,7 +47,7 @@ Partial Friend Class frmMain1
             If intRecCount <> 0 Then
                 Select Case MsgBox("               Do you want to start running?", MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
-                    ' Waits until blnWait is cleared outside this handler; cmdRun only opens
+                    ' Waits until blnWait is cleared: by cmdRun where it refuses to run, else by
                     ' frmRun.
                     blnWait = True
                     cmdRun_Click(cmdRun, New System.EventArgs())
@@ -337,9 +337,9 @@ Leave:
 
         y = EEdump()
 
-        ' EEdump codes -3 and -1024 to -1020, or a failed WaveFileCheck, only raise a warning and
-        ' fall through to the success path. Any other negative code aborts the load.
-        If y = -3 Or (y >= -1024 And y <= -1020) Or Not WaveFileCheck(True) = "ok" Then
+        ' EEdump codes -3 and -1024 to -1020, or a failed WaveFileCheck after a good dump, only raise
+        ' a warning and fall through to the success path. Any other negative code aborts the load.
+        If y = -3 Or (y >= -1024 And y <= -1020) Or (y >= 0 And Not WaveFileCheck(True) = "ok") Then
             MsgBox("Unit has wave files that are not in the database." & ControlChars.CrLf & "  Go to the Audio screen to Link these files")
         ElseIf y < 0 Then
             StatusBar1.Items(1).Text = "Error on loading!"
@@ -380,12 +380,14 @@ RecvError:
             Case MsgBoxResult.Yes
 
             Case MsgBoxResult.No
+                blnWait = False
                 Exit Sub
             End Select
         End If
         If intRecCount = 0 Then
 
             MsgBox("Blank database not allowed!  You must create at least one event.")
+            blnWait = False
             Exit Sub
         End If
 
@@ -403,6 +405,7 @@ RecvError:
         y = y And &H8
         If y = 8 Then
             MsgBox("Unit has a clock/calendar error, go to " & ControlChars.CrLf & "the Set up Clock screen to set the time!")
+            blnWait = False
             Exit Sub
         End If
         frmRun.Show()

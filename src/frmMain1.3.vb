@@ -168,7 +168,7 @@ Partial Friend Class frmMain1
 
         'setup flex grid
         fgrData.Redraw = False
-        fgrData.Cols = 16
+        fgrData.Cols = 17
 
         fgrData.ColWidth(0) = 550
         fgrData.ColWidth(1) = 2300

@@ -172,6 +172,7 @@ Partial Module modDeclarations
         With frmMain1.fgrData
             .Redraw = False
             .Rows = 1001
+            .Cols = 17
             For r = 0 To .Rows - 1
                 For c = 0 To 16
                     SetCell(r, c, If(r = 0, strHeads(c), If(c = 0, CStr(r), "")))

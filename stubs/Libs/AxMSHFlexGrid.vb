@@ -63,8 +63,7 @@ Namespace AxMSHierarchicalFlexGridLib
             End Set
         End Property
 
-        ''' <summary>Column count. A column index past the end (the program sets Cols = 16 and then
-        ''' uses column 16) adds the missing columns.</summary>
+        ''' <summary>Column count.</summary>
         Public Property Cols As Integer
             Get
                 Return colCount
@@ -92,8 +91,7 @@ Namespace AxMSHierarchicalFlexGridLib
         End Property
 
         Private Function ColIndex(ByVal index As Integer) As Integer
-            If index < 0 Then Throw New ArgumentOutOfRangeException("Col", index, "Invalid column value")
-            If index >= colCount Then Cols = index + 1
+            If index < 0 OrElse index >= colCount Then Throw New ArgumentOutOfRangeException("Col", index, "Invalid column value")
             Return index
         End Function
 

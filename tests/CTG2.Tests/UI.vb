@@ -72,6 +72,12 @@ Public Module UI
         If err IsNot Nothing Then Throw New Exception(err.Message, err)
     End Sub
 
+    ''' <summary>Starts the action on the forms' thread and returns at once (for handlers that may wait).</summary>
+    Public Sub Post(action As Action)
+        Start()
+        host.BeginInvoke(action)
+    End Sub
+
     Public Function Run(Of T)(f As Func(Of T)) As T
         Dim r As T
         Run(Sub() r = f())

@@ -43,6 +43,14 @@ Public Class UnitJobsTests
         UI.Handler(Main(), "cmdRecv_Click")
         Dim noNotes = Function(r As String) r.Remove(r.LastIndexOf(vbTab))
         Assert.Equal(Events.Select(noNotes), strRecords.Take(intRecCount).Select(noNotes))
+        ' A dump that fails (time base byte out of range) is an error, even where the unit also has
+        ' waves that the file lacks.
+        u.EE(59) = 3
+        For i = 0 To 13
+            strWaveFiles(i) = ""
+        Next
+        UI.Handler(Main(), "cmdRecv_Click")
+        Assert.Equal("Error on loading!", UI.Run(Function() Main().StatusBar1.Items(1).Text))
         u.Stop()
     End Sub
 
@@ -56,6 +64,17 @@ Public Class UnitJobsTests
         UI.Handler(Main(), "cmdRun_Click")
         Assert.StartsWith("Unit has a clock/calendar error", UI.LastMessage())
         Assert.False(UI.Run(Function() Application.OpenForms.OfType(Of frmRun).Any()))
+        ' Exit's "start running?" Yes, with the run refused, comes back instead of waiting for ever.
+        Dim done = False
+        UI.Answers.Enqueue(DialogResult.Yes)
+        UI.Post(Sub()
+                    Main().GetType().GetMethod("cmdExit_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main(), {Nothing, EventArgs.Empty})
+                    done = True
+                End Sub)
+        Dim returned = UI.WaitFor(Function() done, 8000)
+        blnWait = False
+        Assert.True(returned)
+        Assert.StartsWith("Unit has a clock/calendar error", UI.LastMessage())
         u.Stop()
     End Sub
 
