@@ -89,7 +89,7 @@ Friend Class frmQuickStart
 
         Try
             q = New System.IO.StreamWriter(strSystemPath & "\Contoso High School.dat", False)
-            For zz = 0 To xx
+            For zz = 0 To xx - 1
                 tt = InStr(1, strStack(zz), "$$$")
                 If tt <> 0 Then
                     If tt <> 1 Then
@@ -124,7 +124,7 @@ Friend Class frmQuickStart
 
         Try
             q = New System.IO.StreamWriter(strSystemPath & "\Contoso Business.dat", False)
-            For zz = 0 To xx
+            For zz = 0 To xx - 1
                 tt = InStr(1, strStack(zz), "$$$")
                 If tt <> 0 Then
                     If tt <> 1 Then
@@ -189,7 +189,6 @@ Friend Class frmQuickStart
         frmSignOn.Close()
         Try
             Process.Start(My.Application.Info.DirectoryPath & "\quickstart.pdf")
-            cmdClose_Click(cmdClose, New System.EventArgs())
         Catch ex As Exception
             MsgBox("No Instructions Available!")
         End Try

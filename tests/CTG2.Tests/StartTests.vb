@@ -30,4 +30,18 @@ Public Class StartTests
         Assert.True(UI.WaitFor(Function() Application.OpenForms.OfType(Of frmDiscover).Any()))
         UI.Run(Sub() Forms.frmDiscover.Close())
     End Sub
+
+    <Fact>
+    Public Sub FirstStartWritesSettingsAndKeepsTheSamplesLines()
+        Dim dir = Settings(), sample = Path.Combine(dir, "Contoso High School.dat")
+        Dim lines = File.ReadAllLines(sample).Length
+        Environment.SetEnvironmentVariable("CTG2_DISCOVERY", "127.0.0.1:1")
+        UI.Run(Sub() Forms.frmMain1 = Nothing)
+        UI.Run(Sub() Forms.frmSignOn.Show())
+        Assert.True(UI.WaitFor(Function() Forms.frmMain1.Visible, 15000))
+        Assert.True(File.Exists(Path.Combine(dir, "ctg2a.sys")))
+        Assert.Equal(lines, File.ReadAllLines(sample).Length)
+        Assert.True(UI.WaitFor(Function() Application.OpenForms.OfType(Of frmDiscover).Any()))
+        UI.Run(Sub() Forms.frmDiscover.Close())
+    End Sub
 End Class
