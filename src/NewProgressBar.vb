@@ -15,6 +15,7 @@ Class NewProgressBar : Inherits ProgressBar
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         rect.Width = CInt(rect.Width * (Me.Value / Me.Maximum))
         e.Graphics.FillRectangle(clearBrush, rect)
+        clearBrush.Dispose()
     End Sub
 End Class
 
@@ -70,6 +71,9 @@ Friend Class NewProgressBar2 : Inherits Control
                 temp.DrawRectangle(p1, rec)
                 temp.DrawRectangle(p1, recpg2)
                 temp.FillRectangle(samrtBrush, 1, 1, recpg.Width, recpg.Height)
+                p1.Dispose()
+                samrtBrush.Dispose()
+                bgBrush.Dispose()
 
                 e.Graphics.DrawImage(off, 0, 0)
                 off.Dispose()

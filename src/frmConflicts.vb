@@ -330,8 +330,10 @@ Friend Class frmConflicts
         If result = DialogResult.OK Then
             PrintDocument1.Print()
         End If
+        Exit Sub
 
 Err_Renamed:
+        MsgBox("Print Error!")
     End Sub
 
 
@@ -344,11 +346,14 @@ Err_Renamed:
 
         Dim myGraphics As Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         ' This copies whatever is on screen at the form's bounds, borders included, so any window
         ' covering the form is also printed.
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
+        myGraphics.Dispose()
 
     End Sub
 
@@ -363,8 +368,10 @@ Err_Renamed:
             PrintDocument2.DefaultPageSettings.Margins = New Printing.Margins(25, 25, 50, 50)
             PrintDocument2.Print()
         End If
+        Exit Sub
 
 Err_Renamed:
+        MsgBox("Print Error!")
     End Sub
 
     Private Sub printDocument2_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage

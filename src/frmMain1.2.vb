@@ -356,6 +356,7 @@ Leave:
         Exit Sub
 
 RecvError:
+        FileClose(2)
         StatusBar1.Items(1).Text = "Read Error!"
         Me.Cursor = System.Windows.Forms.Cursors.Default
 

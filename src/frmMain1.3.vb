@@ -350,6 +350,7 @@ Partial Friend Class frmMain1
         Exit Sub
 
 ErrHandler:
+        FileClose(2)
         MsgBox("File error!")
     End Sub
     Public Sub mnuFileNewfile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileNewfile.Click
@@ -406,9 +407,12 @@ ErrHandler:
         Dim myGraphics As System.Drawing.Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
 
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
         Dim memoryGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(memoryImage)
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
+        myGraphics.Dispose()
 
     End Sub
     Public Sub mnuFilePrintdata_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFilePrintdata.Click

@@ -19,8 +19,8 @@ Partial Friend Class frmMain1
             End Select
         End If
 
-        ' Any runtime error from here on jumps to InvalidPort4 and ends the handler silently, so
-        ' frmDiscover is not shown and this form stays visible.
+        ' Any runtime error from here on jumps to InvalidPort4, which reports it and ends the
+        ' handler, so frmDiscover is not shown and this form stays visible.
         On Error GoTo InvalidPort4
 
         If strConnectStatus = "connected" Then
@@ -124,6 +124,7 @@ Partial Friend Class frmMain1
 
         Exit Sub
 InvalidPort4:
+        MsgBox("Communication error!")
     End Sub
 
 

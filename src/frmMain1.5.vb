@@ -169,6 +169,7 @@ Partial Friend Class frmMain1
 
         Exit Sub
 ErrorHandler:
+        FileClose(1)
         StatusBar1.Items(1).Text = "File error"
     End Sub
 
