@@ -81,7 +81,7 @@ Public Class FauxWeb
         'get the response
         ReDim byData(1048576)
         MyNetworkStream.ReadTimeout = 1000
-        MyNetworkStream.Read(byData, 0, 1048576)
+        ReDim Preserve byData(ReadResponse(MyNetworkStream, byData) - 1)
 
         'decode the response
         strResp = (System.Text.Encoding.GetEncoding(28591).GetString(byData))
@@ -111,7 +111,7 @@ Public Class FauxWeb
             'get the response
             ReDim byData(1048576)
             MyNetworkStream.ReadTimeout = 1000
-            MyNetworkStream.Read(byData, 0, 1048576)
+            ReDim Preserve byData(ReadResponse(MyNetworkStream, byData) - 1)
 
             MyNetworkStream.Close()
             MyTcpClient.Close()
@@ -275,7 +275,7 @@ Public Class FauxWeb
         ' The 250 ms read timeout is what makes this version faster than DownloadString. A
         ' response that has not arrived in that time is not read.
         MyNetworkStream.ReadTimeout = 250
-        MyNetworkStream.Read(byData, 0, 1048576)
+        ReDim Preserve byData(ReadResponse(MyNetworkStream, byData) - 1)
         strResp = (System.Text.Encoding.GetEncoding(28591).GetString(byData))
         MyNetworkStream.Close()
         MyTcpClient.Close()
@@ -292,7 +292,7 @@ Public Class FauxWeb
             'get the response
             ReDim byData(1048576)
             MyNetworkStream.ReadTimeout = 250
-            MyNetworkStream.Read(byData, 0, 1048576)
+            ReDim Preserve byData(ReadResponse(MyNetworkStream, byData) - 1)
 
             MyNetworkStream.Close()
             MyTcpClient.Close()
@@ -344,7 +344,7 @@ Public Class FauxWeb
         ReDim byData(1048576)
         ' The first upload read waits two seconds, longer than the other reads.
         MyNetworkStream.ReadTimeout = 2000
-        MyNetworkStream.Read(byData, 0, 1048576)
+        ReDim Preserve byData(ReadResponse(MyNetworkStream, byData) - 1)
         strResp = (System.Text.Encoding.GetEncoding(28591).GetString(byData))
         MyNetworkStream.Close()
         MyTcpClient.Close()
@@ -363,7 +363,7 @@ Public Class FauxWeb
             'get the response
             ReDim byData(1048576)
             MyNetworkStream.ReadTimeout = 1000
-            MyNetworkStream.Read(byData, 0, 1048576)
+            ReDim Preserve byData(ReadResponse(MyNetworkStream, byData) - 1)
 
             MyNetworkStream.Close()
             MyTcpClient.Close()
@@ -374,6 +374,20 @@ Public Class FauxWeb
 
         'return the response
         Return byData
+    End Function
+
+    ''' <summary>
+    ''' Reads the response into byData from its start until the device closes the connection, as
+    ''' it does after each response, so a response sent in several segments is read whole. Returns
+    ''' the number of bytes read.
+    ''' </summary>
+    Private Function ReadResponse(ByVal stream As NetworkStream, ByVal byData() As Byte) As Integer
+        Dim intRead, intTotal As Integer
+        Do
+            intRead = stream.Read(byData, intTotal, 1048576 - intTotal)
+            intTotal = intTotal + intRead
+        Loop While intRead > 0
+        Return intTotal
     End Function
 
     Private Sub Timer_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Elapsed

@@ -386,7 +386,11 @@ Public Class StandInUnit
                 SyncLock Me
                     reply = Latin.GetBytes(WebReply(h.Split(" "c)(0), h.Split(" "c)(1), h, body))
                 End SyncLock
-                s.Write(reply, 0, reply.Length)
+                ' As the unit's web server does, the head and the page go out in separate segments.
+                Dim headLength = Latin.GetString(reply).IndexOf(vbCrLf & vbCrLf) + 4
+                s.Write(reply, 0, headLength)
+                Thread.Sleep(50)
+                s.Write(reply, headLength, reply.Length - headLength)
             End Using
         Catch
         End Try

@@ -44,6 +44,11 @@ Public Class SignInTests
         enter("bells2025", "bells2026")
         Assert.Equal("Passwords do not match", UI.LastMessage())
         Assert.Equal("zenvizo", u.Password)
+        u.Password = "elsewhere"
+        enter("bells2025", "bells2025")
+        Assert.StartsWith("Error2 HTTP/1.1 401 Unauthorized", UI.LastMessage())
+        Assert.DoesNotContain(vbNullChar, UI.LastMessage())
+        u.Password = "zenvizo"
         enter("bells2025", "bells2025")
         Assert.Equal({"bells2025", "bells2025"}, {u.Password, password})
         Assert.True(UI.Run(Function() f.IsDisposed AndAlso Forms.frmMain1.Visible))
