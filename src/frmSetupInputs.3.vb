@@ -265,7 +265,7 @@ Partial Friend Class frmSetupInputs
             StatusBar1.Items.Item(1).Text = "CTG-2A unit updated"
         End If
 
-        StatusBar1.Items.Item(1).Text = "Done!"
+        If StatusBar1.Items.Item(1).Text <> "Error on loading!" Then StatusBar1.Items.Item(1).Text = "Done!"
 
         Me.Cursor = Cursors.Default
 

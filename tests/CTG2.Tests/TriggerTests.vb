@@ -31,8 +31,10 @@ Public Class TriggerTests
         UI.Run(Sub() f.cmbTrigger(1).Text = "disabled")
         UI.Handler(f, "cmdRecv_Click")
         Assert.Equal({"Chime.wav", "Contin", "CN", "N.C.", "Stack"}, UI.Run(Function() {f.cmbTrigger(1).Text, f.cmbType(1).Text, f.cmbRepeat(1).Text, f.cmbContact(1).Text, f.cmbMode(1).Text}))
-        UI.Run(Sub() f.Close())
         u.Stop()
+        UI.Handler(f, "cmdSend_Click")
+        Assert.Equal("Error on loading!", UI.Run(Function() f.StatusBar1.Items(1).Text))
+        UI.Run(Sub() f.Close())
     End Sub
 
     <Fact>
