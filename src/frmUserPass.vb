@@ -120,7 +120,7 @@ Public Class frmUserPass
 				strRespose = System.Text.Encoding.ASCII.GetString(results)
 				
 				If Not strRespose.Contains("SUCCESS") And Not strRespose.Contains("Success") Then
-					MsgBox("Error2 " & strRespose & "\r\n")
+					MsgBox("Error2 " & strRespose & vbCrLf)
 				Else
                     MsgBox("Username and Password updated!")
                     username = TextBoxUsername.Text
@@ -175,7 +175,7 @@ Public Class frmUserPass
                     Close()
 				End If
 			Catch webEx As WebException
-                MsgBox("Error1 " & webEx.Message & "\r\n")
+                MsgBox("Error1 " & webEx.Message & vbCrLf)
 			End Try
 			AllOn()
 		End If
