@@ -314,6 +314,7 @@ ErrorHandler:
         Catch ex As Exception
             Dim msg As String = ex.Message
             MsgBox(msg)
+            AllOn()
         End Try
         
 	End Sub
