@@ -116,9 +116,9 @@ Friend Class frmSignOn
                             TIMEOUTsetting = 0
                         End If
                         Dim currline2 As String = sr.ReadLine
-                        ' If the file ends after the timeout line, currline2 is Nothing and the
-                        ' exception goes to the Catch below.
-                        If currline2.Contains("<NICMAC>") Then
+                        ' If the file ends after the timeout line, currline2 is Nothing, and so
+                        ' are the address, ports and MAC read after it.
+                        If currline2 IsNot Nothing AndAlso currline2.Contains("<NICMAC>") Then
                             NICMACsetting = currline2.Substring(8)
                             strCTG2Aaddress = sr.ReadLine
                         Else
