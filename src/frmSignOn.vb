@@ -104,8 +104,9 @@ Friend Class frmSignOn
         TIMEOUTsetting = 0
 
         If strFileExists Then
+            Dim sr As System.IO.StreamReader = Nothing
             Try
-                Dim sr As New System.IO.StreamReader(strPath)
+                sr = New System.IO.StreamReader(strPath)
                 Dim currline As String = sr.ReadLine
                 If currline IsNot Nothing AndAlso currline.Length > 0 Then
                     If currline.Contains("<TIMEOUT>") Then
@@ -169,6 +170,7 @@ Friend Class frmSignOn
                 End If
                 sr.Close()
             Catch ex As Exception
+                If sr IsNot Nothing Then sr.Close()
                 ' After this message the code still goes on to open the main window with whatever
                 ' was read before the error.
                 MessageBox.Show("A problem occurred reading the setup file (Program Data\Zenvizo\ctg2a.sys, please check the file is OK and the user can access the directory." & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & ex.StackTrace, "Error", MessageBoxButtons.OK)
