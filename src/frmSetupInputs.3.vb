@@ -469,6 +469,7 @@ MissingWaveFiles:
         Exit Sub
 
 ErrorOpen:
+        If Not fs1 Is Nothing Then fs1.Close()
         MsgBox("Error reading data file!")
     End Sub
 
