@@ -488,8 +488,10 @@ ErrorOpen:
         If (result = System.Windows.Forms.DialogResult.OK) Then
             PrintDocument1.Print()
         End If
+        Exit Sub
 
 PrintError:
+        MsgBox("Print Error!")
     End Sub
 
     Private Sub printDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
