@@ -529,7 +529,8 @@ L0:
                 Exit Sub
             End If
             outstr = FWeb.DownloadString(New System.Uri("http://" & strCTG2Aaddress & ":" & strCTG2AHTTPPort & "/protect/CTG2A.htm"))
-            If outstr.Contains(" Success <br><a href=""/protect/CTG2A.htm"">Main Page</a>") Then
+            ' The unit's page reports accepted settings with this success line.
+            If outstr.Contains(" Success <br><a href=""/protect/CTG2A.htm"">Main Page</a>") = False Then
                 StatusBar1.Items(1).Text = "Error"
                 AllOn()
                 Exit Sub

@@ -48,7 +48,8 @@
 ' current nonce): GET /name.xml (no login), GET /protect/Network.xml, POST /protect/network.cgi
 ' (k=v fields host, ip, mask, gw, dns1, dns2, dhcp -> "Success"; the listeners stay on 127.0.0.1),
 ' POST /protect/userpass.cgi (name, pass in hex UTF-8 -> "SUCCESS"), GET /protect/NTP.xml,
-' POST /protect/CTG2A.htm (server, port, intrvl -> 302), GET /protect/CTG2A.htm, POST /protect/firmware.cgi
+' POST /protect/CTG2A.htm (server, port, intrvl -> 302), GET /protect/CTG2A.htm (the settings and
+' " Success <br>" with a Main Page link), POST /protect/firmware.cgi
 ' (multipart field "i", an image whose first line is "V" + the 4-character version -> EE 141-144, "Success").
 ' UDP discovery: "Discovery: ..." -> CRLF lines name, "CTG-2A", MAC 18-E8-0F-xx-xx-xx, version,
 ' READY / RUNNING / BOOTING.
@@ -429,7 +430,7 @@ Public Class StandInUnit
                 PutText(141, img.Substring(1, 4), 4)
                 Return Page("200 OK", "Success")
             Case "GET /protect/CTG2A.htm"
-                Return Page("200 OK", "<html><body>NTP server " & NtpServer & " port " & NtpPortSetting & " interval " & NtpInterval & "</body></html>")
+                Return Page("200 OK", "<html><body>NTP server " & NtpServer & " port " & NtpPortSetting & " interval " & NtpInterval & " Success <br><a href=""/protect/CTG2A.htm"">Main Page</a></body></html>")
         End Select
         Return Page("404 Not Found", "Not found")
     End Function

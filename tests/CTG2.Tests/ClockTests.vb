@@ -33,6 +33,7 @@ Public Class ClockTests
                End Sub)
         UI.Answers.Enqueue(DialogResult.No)
         UI.Handler(f, "cmdSend_Click")
+        Assert.Equal("CTG-2A unit updated", UI.Run(Function() f.StatusBar1.Items(1).Text))
         Assert.Equal({8, "localhost"}, New Object() {CInt(u.EE(60)), u.NtpServer})
         Assert.Contains("Pacific", File.ReadAllLines(dat)(2))
         UI.Run(Sub() f.cmbTimeZone.Text = "Central")
