@@ -44,6 +44,7 @@ Friend Class frmDST
                             intCount = intRecCount
                         Case vbNo
                             cmdClose.Enabled = True
+                            bolUploadWasClicked = False ' stops an upload too
                             Exit Sub
                     End Select
                 End If
@@ -122,6 +123,7 @@ WriteError:
 
         bolUploadWasClicked = True
         cmdApply_Click(cmdApply, New System.EventArgs())
+        If Not bolUploadWasClicked Then Exit Sub
         cmdClose.Enabled = False
         bolUploadWasClicked = False
 

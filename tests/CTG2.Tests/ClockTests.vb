@@ -109,6 +109,11 @@ Public Class ClockTests
         UI.Run(Sub()
                    f.cmbMonthStart.Text = "April" : f.cmbSundayStart.Text = "Third" : f.cmbMonthStop.Text = "October"
                End Sub)
+        strRecords(0) = String.Join(vbTab, {"1-Day", "", "", "", "62", "8:00 AM", "Gone.wav", "", "15", ""}) : intRecCount = 1
+        UI.Answers.Enqueue(DialogResult.No) ' the wave is not in the Audio screen: No stops the upload too
+        UI.Handler(f, "cmdUpload_Click")
+        Assert.Equal({"CTG-2A unit data displayed", "True"}, UI.Run(Function() {f.StatusBar1.Items(1).Text, CStr(f.cmdClose.Enabled)}))
+        strRecords(0) = "" : intRecCount = 0
         UI.Handler(f, "cmdUpload_Click")
         Assert.Equal(New Byte() {4, 3, &H10, 1}, u.EE.Skip(225).Take(4).ToArray())
         Assert.EndsWith("April" & vbTab & "Third" & vbTab & "October" & vbTab & "First", File.ReadAllLines(dat)(2))
