@@ -22,11 +22,12 @@ Friend Class frmSetupClock
     Private PCTimeServer As String = "null"
     ''' <summary>
     ''' GetNetworkTime reports failure as all-0xFF timestamps, the last value of the 32-bit NTP
-    ''' seconds count. Callers compare its result against these two fields. EndTime2 covers the case
-    ''' where the fraction rounds up to a whole second.
+    ''' seconds count. Callers compare its result against these two fields, which hold that UTC time
+    ''' converted to local time, as GetNetworkTime returns it. EndTime2 covers the case where the
+    ''' fraction rounds up to a whole second.
     ''' </summary>
-    Private EndTime As DateTime = DateTime.ParseExact("2/7/2036 12:28:15.999 AM", "M/d/yyyy h:mm:ss.fff tt", MyCulture)
-    Private EndTime2 As DateTime = DateTime.ParseExact("2/7/2036 12:28:16 AM", "M/d/yyyy h:mm:ss tt", MyCulture)
+    Private EndTime As DateTime = DateTime.ParseExact("2/7/2036 6:28:15.999 AM", "M/d/yyyy h:mm:ss.fff tt", MyCulture).ToLocalTime
+    Private EndTime2 As DateTime = DateTime.ParseExact("2/7/2036 6:28:16 AM", "M/d/yyyy h:mm:ss tt", MyCulture).ToLocalTime
     Dim FWeb As FauxWeb
     Private bolDontSendTime As Boolean
     Private Sub chkDSTenable_CheckStateChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles chkDSTenable.CheckStateChanged

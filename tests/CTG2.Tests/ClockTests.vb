@@ -39,6 +39,10 @@ Public Class ClockTests
         UI.Run(Sub() f.cmbTimeZone.Text = "Central")
         UI.Handler(f, "cmdRecv_Click")
         Assert.Equal({"Pacific", "localhost"}, UI.Run(Function() {f.cmbTimeZone.Text, f.TextBoxNTPServer.Text}))
+        Dim closed As New Net.Sockets.UdpClient(0) ' a port no time server answers on
+        u.NtpPortSetting = CType(closed.Client.LocalEndPoint, Net.IPEndPoint).Port : closed.Close()
+        UI.Handler(f, "cmdRecv_Click")
+        Assert.Equal("Unable to connect to time server", UI.Run(Function() f.LabelServerTime.Text))
         UI.Run(Sub() f.Close())
         u.Stop()
     End Sub
