@@ -37,6 +37,7 @@ Friend Class frmSetupClock
         Dim strDate As String
         Dim DTliteral As DateTime
         Dim dayofweek As String
+        On Error GoTo err_Renamed
         ' A single space is the blank list entry. If any part is blank, there is no date to check
         ' yet.
         If cmbYear.Text = " " Then
@@ -50,10 +51,15 @@ Friend Class frmSetupClock
         End If
         strDate = cmbMonth.Text & "/" & cmbDate.Text & "/" & cmbYear.Text
         ' Parses a string such as "February/29/2024". An impossible date such as
-        ' "February/30/2024" throws.
+        ' "February/30/2024" throws; the handler below tells the user and clears the date.
         DTliteral = DateTime.ParseExact(strDate, "MMMM/d/yyyy", MyCulture)
         dayofweek = GetDOW(DTliteral)
         txtDay.Text = dayofweek
+        On Error GoTo 0
+        Exit Sub
+err_Renamed:
+        MsgBox(cmbMonth.Text & " does not have " & cmbDate.Text & " days!")
+        cmbDate.Text = " "
     End Sub
     Private Sub cmbMonth_SelectedIndexChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmbMonth.SelectedIndexChanged
         Dim strDate As String

@@ -66,6 +66,10 @@ Public Class ClockTests
         Prepare("")
         Dim u As StandInUnit = Nothing, f = OpenClock(u)
         UI.Run(Sub()
+                   f.cmbDate.Text = " " : f.cmbYear.Text = "2031" : f.cmbMonth.Text = "February" : f.cmbDate.Text = "30"
+               End Sub)
+        Assert.Equal({"February does not have 30 days!", " "}, {UI.LastMessage(), UI.Run(Function() f.cmbDate.Text)})
+        UI.Run(Sub()
                    f.cmbYear.Text = "2031" : f.cmbMonth.Text = "October" : f.cmbDate.Text = "14" : f.txtDay.Text = "Tuesday" : f.cmbTime.Text = "7:05 PM"
                End Sub)
         UI.Handler(f, "cmdSet_Click")
