@@ -544,6 +544,7 @@ L0:
             End If
         Catch ex As Exception
             StatusBar1.Items(1).Text = "Error"
+            AllOn()
             Exit Sub
         End Try
 
@@ -621,7 +622,7 @@ L0:
         ' The unit must answer this frame with "Q" and CR before the clock frame is sent.
         If strData <> "Q" & Chr(13) Then
             MsgBox("ERROR on Next")
-
+            Call AllOn()
             Exit Sub
         End If
 
@@ -739,7 +740,7 @@ L0:
         ' stops here.
         If strData <> "S" & Chr(13) Then
             MsgBox("ERROR on Data")
-
+            Call AllOn()
             Exit Sub
         End If
         ' Clears bit 0x08 of EEPROM byte 248 after a successful set. mnuFileExit_Click refuses to

@@ -83,6 +83,18 @@ Public Class ClockTests
     End Sub
 
     <Fact>
+    Public Sub UploadOrSetThatFailsLeavesTheButtonsOn()
+        Prepare("")
+        Dim u As StandInUnit = Nothing, f = OpenClock(u)
+        u.Stop()
+        UI.Handler(f, "cmdSend_Click")
+        Assert.Equal({"Error", "True"}, UI.Run(Function() {f.StatusBar1.Items(1).Text, CStr(f.cmdClose.Enabled)}))
+        UI.Handler(f, "cmdSet_Click")
+        Assert.Equal({"ERROR on Next", "True"}, {UI.LastMessage(), UI.Run(Function() CStr(f.cmdClose.Enabled))})
+        UI.Run(Sub() f.Close())
+    End Sub
+
+    <Fact>
     Public Sub SyncSetsUnitClockFromTimeServer()
         Prepare("")
         Dim u As StandInUnit = Nothing, f = OpenClock(u)
