@@ -1246,9 +1246,9 @@ screenerror:
                     BadSetting = True
                 End If
             Else
-                ' The source is the first space-separated token, with any comma suffix removed;
-                ' "time.example,0x9" gives "time.example".
-                PCTimeServer = w32tm_output.Split(New Char() {" "c})(0)
+                ' The source is the first space-separated token, with any comma suffix and line
+                ' break removed; "time.example,0x9" gives "time.example".
+                PCTimeServer = w32tm_output.Split(New Char() {" "c})(0).Trim()
                 If PCTimeServer.Contains(",") = True Then
                     PCTimeServer = PCTimeServer.Split(New Char() {","c})(0)
                 End If
