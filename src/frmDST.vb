@@ -98,6 +98,7 @@ Friend Class frmDST
         cmdClose.Enabled = True
         Exit Sub
 WriteError:
+        FileClose(2)
         StatusBar1.Items(1).Text = "File Error!"
         cmdClose.Enabled = True
 
