@@ -339,6 +339,7 @@ LoadErr:
         Me.StatusBar1.Items(1).Text = "File data displayed"
         Exit Sub
 OpenErr:
+        If IsNothing(ts) = False Then ts.Close()
         MsgBox("File Error!")
         Me.StatusBar1.Items(1).Text = "File error!"
     End Sub

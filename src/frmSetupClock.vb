@@ -1049,6 +1049,7 @@ ReadNTPaddress: 'If the saved settings don't include the time server settings, a
         StatusBar1.Items(1).Text = "File data displayed"
         Exit Sub
 err_general:
+        If IsNothing(tstrmDAT) = False Then tstrmDAT.Close()
         MsgBox("Error reading data file!")
     End Sub
     Sub mnuFilePrint_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuFilePrint.Click
