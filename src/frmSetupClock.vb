@@ -1078,11 +1078,13 @@ err_Renamed:
     Private Sub CaptureScreen()
         Dim myGraphics As Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
+        If IsNothing(memoryImage) = False Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         ' Copies the screen area at the form's outer bounds, including the title bar and border.
         ' Anything overlapping the form is captured too.
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose() : myGraphics.Dispose()
     End Sub
     Sub mnuFileSave_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnuFileSave.Click
         bolUploadWasClicked = False
