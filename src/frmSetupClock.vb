@@ -1223,6 +1223,7 @@ screenerror:
             'When the command is executed and it returns a result
             'We capture this result by reading the StandardOutput
             w32tm_output = w32tm_p.StandardOutput.ReadToEnd
+            w32tm_p.Dispose()
 
             If w32tm_output.Contains("0x80070426") = True Then 'Windows Time Service not started
                 Dim timeserviceoff As DialogResult = MessageBox.Show("The Windows Time service has not been started.  Unable to read local settings.  Would you like to attempt to scan for a network time server?", "ERROR", MessageBoxButtons.YesNo)
@@ -1275,6 +1276,7 @@ screenerror:
             'We capture this result by reading the StandardOutput
             w32tm_output = w32tm_p.StandardOutput.ReadToEnd
             w32tm_output &= w32tm_p.StandardError.ReadToEnd
+            w32tm_p.Dispose()
 
             ' net time names the server as \\name. If there is no such token, or message 3912
             ' appears, no server was found.
