@@ -312,19 +312,20 @@ errorhandler:
                 q = x
                 y = strLength2
                 ' A file longer than lngSlotSize spills into the following slots. Each pass takes
-                ' one slot off the remaining length, and the run stops at slot 13.
-                Do While strLength2 > 0 And q < 14
+                ' one slot off the remaining length, and the run stops at slot 13. The file's own
+                ' slot is always filled, even when its length is 0.
+                Do While (strLength2 > 0 Or q = x) And q < 14
                     Application.DoEvents()
                     If q = x Then
                         strWaveFiles(q) = strStack(x) 'first file correct
                     Else
-                        ' Continuation slots copy the file's name, total length y and rate. They
-                        ' keep field 6 from their own strStack entry and take their own index.
+                        ' Continuation slots copy the file's name, total length y, rate and field
+                        ' 6 from the file's strStack entry, and take their own index.
                         strWaveFiles(q) = GetData(strStack(x), 1)
                         strWaveFiles(q) = strWaveFiles(q) & vbTab & q
                         strWaveFiles(q) = strWaveFiles(q) & vbTab & y
                         strWaveFiles(q) = strWaveFiles(q) & vbTab & 0
-                        strWaveFiles(q) = strWaveFiles(q) & vbTab & rate & vbTab & GetData(strStack(q), 6)
+                        strWaveFiles(q) = strWaveFiles(q) & vbTab & rate & vbTab & GetData(strStack(x), 6)
                     End If
                     q = q + 1
                     strLength2 = strLength2 - lngSlotSize
