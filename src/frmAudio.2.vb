@@ -307,7 +307,7 @@ Partial Friend Class frmAudio
     End Sub
     Private Sub frmAudio_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' cmdMain is off while AllOff has the controls locked, so closing is refused during
-        ' device work, including the close from Timer5.
+        ' device work. The close from Timer5 follows AllOn, so it goes ahead.
         If cmdMain.Enabled Then
             If strSaved = "notsaved" Then
                 Select Case MsgBox("Entered data will be lost, continue?", MsgBoxStyle.YesNo)

@@ -106,6 +106,7 @@ Partial Friend Class frmAudio
 
         If blnSwitchError Then
             blnSwitchError = False
+            Call AllOn()
             Timer5.Enabled = True
             Exit Sub
         End If
@@ -173,7 +174,7 @@ Partial Friend Class frmAudio
                                     dlgDBselectOpen.FileName = strTmp1 & ".wav"
                                     StatusBar1.Items.Item(1).Text = "Looking for """ & strTmp1 & ".wav"""
                                     dlgDBselectOpen.Filter = "Wave Files (*.wav)|*.wav"   'Choose file type..."
-                                    dlgDBselectOpen.ShowDialog()
+                                    If dlgDBselectOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then dlgDBselectOpen.FileName = ""
 
                                     If dlgDBselectOpen.FileName <> "" Then
 
@@ -257,7 +258,7 @@ Partial Friend Class frmAudio
                                 dlgDBselectOpen.FileName = strTmp1 & ".wav"
                                 StatusBar1.Items.Item(1).Text = "Looking for """ & strTmp1 & ".wav"""
                                 dlgDBselectOpen.Filter = "Wave Files (*.wav)|*.wav"   'Choose file type..."
-                                dlgDBselectOpen.ShowDialog()
+                                If dlgDBselectOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then dlgDBselectOpen.FileName = ""
 
                                 If dlgDBselectOpen.FileName <> "" Then
                                     'The dlgDBselectOpen is included in the system resource files of this program...
@@ -398,6 +399,7 @@ Partial Friend Class frmAudio
             If blnSwitchError Then
                 blnSwitchError = False
                 MsgBox("USB switching error!")
+                Call AllOn()
                 Exit Sub
             End If
 

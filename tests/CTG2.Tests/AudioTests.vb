@@ -84,6 +84,37 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub RefreshKeepsACancelledRelinkAndGivesTheScreenBackAfterASwitchError()
+        Dim u = Unit.Connect()
+        Dim f = Open("connected"), lines = File.ReadAllLines(strFilePath), gong = CType(lines.Clone(), String())
+        gong(7) = "C:\w\Gong.wav" & vbTab & "0" & vbTab & "22050" & vbTab & "0" & vbTab & "11025" & vbTab & "15"
+        File.WriteAllLines(strFilePath, gong)
+        strRecords(0) = strRecords(0).Replace("C:\w\Bell.wav", "Bell.wav")
+        UI.Answers.Enqueue(DialogResult.Yes)
+        OnForm("DialogForm", Sub(d) CType(GetType(FileDialog).GetField("cancelButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.dlgDBselectOpen), Button).PerformClick())
+        UI.Handler(f, "cmdDirectory_Click")
+        Assert.Equal("Bell.wav" & vbTab & "0" & vbTab & "22050" & vbTab & "0" & vbTab & "11025" & vbTab & "15", strWaveFiles(0))
+        Assert.DoesNotContain(UI.Messages, Function(m) m.StartsWith("There are events that use this file"))
+        File.WriteAllLines(strFilePath, lines)
+        UI.Messages.Clear()
+        Dim t As Timer = Nothing
+        UI.Run(Sub()
+                   t = New Timer With {.Interval = 20}
+                   AddHandler t.Tick, Sub()
+                                          If f.StatusBar1.Items(1).Text <> "Clearing USART - - -" Then Return
+                                          t.Stop()
+                                          u.Stop()
+                                      End Sub
+                   t.Start()
+               End Sub)
+        UI.Handler(f, "cmdDirectory_Click")
+        UI.Run(Sub() t.Dispose())
+        Assert.Equal({"ERROR on switch Main micro", "USB switching error!"}, UI.Messages)
+        Assert.True(UI.Run(Function() f.cmdMain.Enabled AndAlso f.cmdDirectory.Enabled))
+        Done(f, u)
+    End Sub
+
+    <Fact>
     Public Sub SelectingASlotShowsItsVolume()
         Dim f = Open("file")
         UI.Run(Sub() f.optLoc(1).Checked = True)
