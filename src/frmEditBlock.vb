@@ -315,6 +315,8 @@ Friend Class frmEditBlock
 				Next 
 			Next 
 			intRecCount = intRecCount - c
+			' The count is already reduced, so the growth added after the paste is none.
+			c = 0
 		End If
 		
 		' now paste copy

@@ -169,6 +169,11 @@ Public Class MainFileTests
         UI.Run(Sub() b.cmdDelete.PerformClick())
         Assert.Equal({"2", "", "School day starts"}, {CStr(intRecCount), strRecords(2), UI.Run(Function() At(m, 1, 16).Text)})
         Assert.Equal(SystemColors.Window.ToArgb(), UI.Run(Function() At(m, 3, 1).CellBackColor.ToArgb()))
+        b = Tick(Of frmEditBlock)(m, False, 1)
+        UI.Run(Sub() b.cmdCopy.PerformClick())
+        b = Tick(Of frmEditBlock)(m, False, 1, 2)
+        UI.Run(Sub() b.cmdPaste.PerformClick())
+        Assert.Equal({"1", ""}, {CStr(intRecCount), strRecords(1)})
     End Sub
 
     <Fact>
