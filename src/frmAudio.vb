@@ -542,6 +542,7 @@ Partial Friend Class frmAudio
 ErrSection:
 
         MsgBox("File error!")
+        If Not Y Is Nothing Then Y.Close()
         Call AllOn()
 
     End Sub
