@@ -514,13 +514,12 @@ Partial Friend Class frmAudio
 
         For I = 0 To 13
 
-            ' Setting J to 13 ends the inner loop at the first entry that differs. So only the
-            ' leading run of matching strMissingWaves entries is cleared for each wave.
+            ' Setting J to 13 ends the inner loop once the matching strMissingWaves entry is
+            ' cleared, wherever it is in the list.
             For J = 0 To 13
 
                 If strMissingWaves(J) = strWaveFiles(I) Then
                     strMissingWaves(J) = ""
-                Else
                     J = 13
                 End If
 
