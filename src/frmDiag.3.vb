@@ -189,7 +189,12 @@ ErrHandler:
             Exit Sub
         End If
         intBlockCount = Val(txtBlocks.Text)
-        ' The fill value must be 0 to 255, or CByte throws when the blocks are sent.
+        ' The fill value is sent as one byte of each block, so it cannot exceed 255 (FF).
+        If Convert((txtEEdata.Text)) > 255 Then
+            AllOn()
+            MsgBox("FF data max!")
+            Exit Sub
+        End If
         intZero = Convert((txtEEdata.Text))
         DiagMuxSet()
         Timer1.Enabled = True

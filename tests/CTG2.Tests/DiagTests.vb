@@ -46,6 +46,12 @@ Public Class DiagTests
         Assert.True(u.ExtMem.Skip(&H100).Take(127).All(Function(b) b = &HA5) AndAlso u.ExtMem(&HFF) = 0 AndAlso u.ExtMem(&H180) = 0)
         Dim lines = UI.Run(Function() f.txtData.Lines)
         Assert.Equal({"0100: A5 A5 A5 A5 A5 A5 A5 A5   A5 A5 A5 A5 A5 A5 A5 A5 ", "0170: A5 A5 A5 A5 A5 A5 A5 A5   A5 A5 A5 A5 A5 A5 A5 07 "}, {lines(0), lines(7)})
+        UI.Run(Sub()
+                   f.txtEEdata.Text = "100"
+                   f.cmdWrite.PerformClick()
+               End Sub)
+        Assert.Equal("FF data max!", UI.LastMessage())
+        Assert.True(UI.Run(Function() f.cmdWrite.Enabled))
         UI.Run(Sub() f.Close())
         u.Stop()
     End Sub
