@@ -202,7 +202,7 @@ Friend Class FauxComm
                 ElseIf BufferArray(0) = 1 Then   'Received Nonce as response
                     ' A repeat of the challenge just answered means the token was rejected, so the
                     ' user is asked to log in again.
-                    If System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, BufferArray.Length - 1) = Nonce Then
+                    If System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, SizeOfBuffer - 1) = Nonce Then
                         'Received same Nonce response as the last transmission
                         Dim previousUserName As String = username
                         Dim previousPassword As String = password
@@ -218,7 +218,7 @@ Friend Class FauxComm
                         Loop
                         ' On cancel, the rejected challenge is kept and the command gives up.
                         If bolLoginCancelled = True Then
-                            Nonce = System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, BufferArray.Length - 1)
+                            Nonce = System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, SizeOfBuffer - 1)
                             Return ""
                         ElseIf previousUserName <> username Or previousPassword <> password Then 'New login character added? 
                             CountAuthenticationAttempts = 0
@@ -255,7 +255,7 @@ Friend Class FauxComm
             Loop Until (CountAuthenticationAttempts > 3)        'Abort if too many attempts
             MsgBox("Authentication failed!")
             ' The last challenge is kept for the next command's token.
-            Nonce = System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, BufferArray.Length - 1)
+            Nonce = System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, SizeOfBuffer - 1)
             Return ""
         End Get
     End Property
@@ -363,7 +363,7 @@ Friend Class FauxComm
                     Return SizeOfBuffer - 1
                 Else
                     If BufferArray(0) = 1 Then  'Received Nonce as response
-                        If System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, BufferArray.Length - 1) = Nonce Then
+                        If System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, SizeOfBuffer - 1) = Nonce Then
                             'Received same Nonce response as the last transmission
                             Dim previousUserName As String = username
                             Dim previousPassword As String = password
@@ -376,7 +376,7 @@ Friend Class FauxComm
                                 Application.DoEvents()
                             Loop
                             If bolLoginCancelled = True Then
-                                Nonce = System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, BufferArray.Length - 1)
+                                Nonce = System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, SizeOfBuffer - 1)
                                 Return 0
                             ElseIf previousUserName <> username Or previousPassword <> password Then 'New login character added? 
                                 CountAuthenticationAttempts = 0
@@ -409,7 +409,7 @@ Friend Class FauxComm
                 End If
             Loop Until CountAuthenticationAttempts > 3        'Abort if too many attempts
             MsgBox("Authentication failed!")
-            Nonce = System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, BufferArray.Length - 1)
+            Nonce = System.Text.Encoding.GetEncoding(28591).GetString(BufferArray, 1, SizeOfBuffer - 1)
             Return 0
         End Get
     End Property

@@ -29,6 +29,17 @@ Public Class SignInTests
     End Sub
 
     <Fact>
+    Public Sub RefusedTokenOnLongReplyBringsUpLogin()
+        Dim u = Unit.Connect()
+        password = "wrong"
+        Dim reply As String = Nothing
+        Dim login = ConnectTests.Refused(Sub() reply = UnitAsk(Frame(169, 1, 0, 0), 67))
+        UI.Handler(login, "cmdCancel_Click")
+        Assert.True(UI.WaitFor(Function() reply = ""))
+        u.Stop()
+    End Sub
+
+    <Fact>
     Public Sub ChangedPasswordIsTheOneTheUnitAcceptsAndMismatchIsRefused()
         Dim u = ConnectTests.Connected()
         BolSavePassword = False
