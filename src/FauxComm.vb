@@ -355,7 +355,7 @@ Friend Class FauxComm
                         ' 10-byte buffer and a return of 10.
                         ReDim InputArrayByteBuffer(SizeOfBuffer - 2)
                     Else
-                        If InputArrayByteBuffer.Length <> SizeOfBuffer - 2 Then
+                        If InputArrayByteBuffer.Length <> SizeOfBuffer - 1 Then
                             ReDim InputArrayByteBuffer(SizeOfBuffer - 2)
                         End If
                     End If

@@ -380,7 +380,7 @@ ErrorOpen:
                 Dim msgFromSerialPort() As Byte
                 SingleByteIn = frmMain1.SaxComm.InputArray_GetBytesAvailable
                 msgFromSerialPort = frmMain1.SaxComm.InputArray_GetArray
-                If SingleByteIn <> 2 Or msgFromSerialPort(1) <> 13 Then
+                If SingleByteIn <> 2 OrElse msgFromSerialPort(1) <> 13 Then
                     'Looking for a single message that is  [CHAR][13]
                     AllOn()
                     'Build a string showing all the bytes recieved for the single message
@@ -392,7 +392,7 @@ ErrorOpen:
                         Dim n As Integer
                         strMsg2.Clear()
                         Dim totalBytesThisMess As Integer = SingleByteIn
-                        For n = 0 To totalBytesThisMess
+                        For n = 0 To totalBytesThisMess - 1
                             strMsg2.Append(msgFromSerialPort(n).ToString("X2") & " ")
                         Next
                         strExByteThisMsg = strMsg2.ToString

@@ -288,8 +288,9 @@ Partial Friend Class frmDiag
         frmMain1.SaxComm.InTimeOut = 1000 'increased from 250
         frmMain1.SaxComm.OutputArray = New Byte() {&HAB, 1, 0, 6, bytComplement, 13} '0x14411 = &H4411 + 04
         strDecoded = frmMain1.SaxComm.Input
-        ' A reply that does not begin with "[" is reported and no trigger states are shown.
-        If Strings.Left(strDecoded, 1) <> "[" Then
+        ' A reply that does not begin with "[" or has no status byte after it is reported and no
+        ' trigger states are shown.
+        If Strings.Left(strDecoded, 1) <> "[" OrElse Len(strDecoded) < 2 Then
             MsgBox("ERROR on PortB read")
         Else
             strDecodedDec = Mid(strDecoded, 2, 1)

@@ -1,3 +1,6 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
 Imports CTG2
 
 Public Class DiagTests
@@ -7,6 +10,36 @@ Public Class DiagTests
         UI.Typed.Enqueue(code)
         UI.Run(Sub() Forms.frmMain1.mnuToolsDiagnostics_Click(Nothing, EventArgs.Empty))
         Return UI.Run(Function() If(Forms.frmDiag.Visible, Forms.frmDiag, Nothing))
+    End Function
+
+    ''' <summary>A unit on loopback whose data replies are what answer gives for each request's payload, connected to as Unit.Connect does.</summary>
+    Private Shared Function Answering(answer As Func(Of Byte(), Byte())) As TcpListener
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim t As New Thread(Sub()
+                                Try
+                                    Using c = l.AcceptTcpClient(), s = c.GetStream()
+                                        Do
+                                            Dim frame(s.ReadByte() * 256 + s.ReadByte() - 3) As Byte, got = 0
+                                            Do While got < frame.Length
+                                                Dim n = s.Read(frame, got, frame.Length - got)
+                                                If n = 0 Then Return
+                                                got += n
+                                            Loop
+                                            Dim reply = New Byte() {0}.Concat(answer(frame.Skip(32).ToArray())).ToArray()
+                                            s.Write(reply, 0, reply.Length)
+                                        Loop
+                                    End Using
+                                Catch
+                                End Try
+                            End Sub) With {.IsBackground = True}
+        t.Start()
+        strConnectStatus = "connected"
+        UI.Run(Sub()
+                   Forms.frmMain1.SaxComm = New FauxComm() With {.CommPort = "127.0.0.1", .NetworkPort = CType(l.LocalEndpoint, IPEndPoint).Port}
+                   Forms.frmMain1.SaxComm.PortOpen = True
+               End Sub)
+        Return l
     End Function
 
     <Fact>
@@ -54,5 +87,28 @@ Public Class DiagTests
         Assert.True(UI.Run(Function() f.cmdWrite.Enabled))
         UI.Run(Sub() f.Close())
         u.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub RepliesTooShortOrLongAreReportedAsErrors()
+        Dim audio As Byte()() = {New Byte() {5, 13}, New Byte() {5, 13, 7}}
+        Dim l = Answering(Function(p) If(p(0) = 82, audio(Math.Min(p(1), audio.Length - 1)), If(p(0) = 171, New Byte() {91}, New Byte() {83, 13})))
+        Dim f = OpenDiag("845464")
+        UI.Run(Sub()
+                   f.optSelect(1).Checked = True
+                   f.cmdReadInt.PerformClick()
+               End Sub)
+        Assert.Contains("Byte Number:1This Byte message:05 0D 07 " & vbCrLf, UI.LastMessage())
+        audio = {New Byte() {5}}
+        UI.Run(Sub() f.cmdReadInt.PerformClick())
+        Assert.Contains("Byte Number:0This Byte message:05 " & vbCrLf, UI.LastMessage())
+        UI.Run(Sub() f.ButtonTriggerStatus.PerformClick())
+        Assert.Equal("ERROR on PortB read", UI.LastMessage())
+        Assert.True(UI.Run(Function() f.cmdReadInt.Enabled))
+        UI.Run(Sub()
+                   f.Close()
+                   Forms.frmMain1.SaxComm.PortOpen = False
+               End Sub)
+        l.Stop()
     End Sub
 End Class
