@@ -230,6 +230,9 @@ ErrorOpen:
         If blnSwitchError Then
             blnSwitchError = False
             lblStatus.Text = "USB switching error!"
+            Timer1.Interval = 500
+            AllOn()
+            Exit Sub
         End If
 
         lblStatus.Text = ""
