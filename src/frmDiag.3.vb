@@ -98,6 +98,7 @@ Partial Friend Class frmDiag
                 PrintDocument1.Print()
             End If
         Catch
+            lblStatus.Text = "Error!"
         End Try
 	End Sub
 
@@ -155,6 +156,7 @@ Partial Friend Class frmDiag
         End If
 
         e.Graphics.DrawString(CloseString, PrintFont, System.Drawing.Brushes.Black, LeftMargin, TopMargin)
+        PrintFont.Dispose()
         Exit Sub
 ErrHandler:
         lblStatus.Text = "Error!"
