@@ -194,7 +194,7 @@ Friend Class FauxComm
                         For Counter = 0 To SizeOfBuffer - 1
                             mystring.Append(BufferArray(Counter).ToString("X2") & " ")
                         Next Counter
-                        DebugOutput = DebugOutput & mystring.ToString & "\r\n"
+                        DebugOutput = DebugOutput & mystring.ToString & vbCrLf
                         Return retString
                     Else
                         Return retString
