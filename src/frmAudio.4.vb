@@ -349,7 +349,9 @@ ErrorOpen:
         PrintDialog1.Document = PrintDocument1
         On Error GoTo PrintError
         If PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then PrintDocument1.Print()
+        Exit Sub
 PrintError:
+        MsgBox("Print Error!")
     End Sub
 
     Private Sub printDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -357,8 +359,13 @@ PrintError:
     End Sub
 
     Private Sub CaptureScreen()
-        memoryImage = New Bitmap(Me.Size.Width, Me.Size.Height, Me.CreateGraphics())
-        Graphics.FromImage(memoryImage).CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size)
+        Dim myGraphics As Graphics = Me.CreateGraphics()
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
+        memoryImage = New Bitmap(Me.Size.Width, Me.Size.Height, myGraphics)
+        Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
+        memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size)
+        memoryGraphics.Dispose()
+        myGraphics.Dispose()
     End Sub
 
     Private Sub mnuFileClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileClose.Click
