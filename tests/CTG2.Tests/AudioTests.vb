@@ -18,6 +18,7 @@ Public Class AudioTests
         Next
         strRecords(0) = "1-Weekday" & vbTab & vbTab & vbTab & vbTab & "62" & vbTab & "8:00 AM" & vbTab & "C:\w\Bell.wav" & vbTab & vbTab & "15" & vbTab
         strRecords(1) = "" : intRecCount = 1
+        UI.Run(Sub() ClearDisplay()) ' the main window's grid, laid out as its Load does
         UI.Messages.Clear()
         Dim f = UI.Run(Function() Forms.frmAudio)
         UI.Run(Sub() f.Show())
