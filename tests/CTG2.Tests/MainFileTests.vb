@@ -72,20 +72,20 @@ Public Class MainFileTests
 
     <Fact>
     Public Sub NewFromTheUnitGivesEachWaveItsSlots()
-        Dim f = UI.Run(Function() Forms.frmNew), handle = UI.Run(Function() f.Handle) ' BeginInvoke needs the handle
+        Dim f = UI.Run(Function() Forms.frmNew)
         Dim entry = Function(slot As Integer, name As String, rate As Integer, length As Integer) ChrW(slot) & name.PadRight(16) & String.Concat(BitConverter.GetBytes(rate).Concat(BitConverter.GetBytes(length)).Select(Function(x) ChrW(x)))
         Array.Clear(strUnitDirectories, 0, 14)
         strUnitDirectories(0) = entry(0, "Beep", 11025, 0) : strUnitDirectories(2) = entry(2, "Long", 22050, 2 * 589824) : lngSlotSize = 589824
         Dim done = False, err As Exception = Nothing
-        UI.Run(Sub() f.BeginInvoke(New MethodInvoker(Sub()
-                                                         Try
-                                                             UI.Handler(f, "ConvertUnitAudio")
-                                                         Catch ex As Exception
-                                                             err = ex
-                                                         End Try
-                                                         done = True
-                                                     End Sub)))
-        Dim finished = Threading.SpinWait.SpinUntil(Function() done, 5000)
+        UI.Post(Sub()
+                    Try
+                        UI.Handler(f, "ConvertUnitAudio")
+                    Catch ex As Exception
+                        err = ex
+                    End Try
+                    done = True
+                End Sub)
+        Dim finished = Threading.SpinWait.SpinUntil(Function() done, 5000) ' not WaitFor: the forms' thread is busy
         If Not finished Then strUnitDirectories(0) = "" ' lets a loop stuck on slot 0 go on
         Assert.True(Threading.SpinWait.SpinUntil(Function() done, 5000) AndAlso finished AndAlso err Is Nothing)
         Dim wave = Function(n As String, slot As Integer, length As Integer, rate As Integer) n & ".wav" & vbTab & slot & vbTab & length & vbTab & "0" & vbTab & rate & vbTab & "15"

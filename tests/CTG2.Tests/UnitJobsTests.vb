@@ -68,7 +68,7 @@ Public Class UnitJobsTests
         Dim done = False
         UI.Answers.Enqueue(DialogResult.Yes)
         UI.Post(Sub()
-                    Main().GetType().GetMethod("cmdExit_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main(), {Nothing, EventArgs.Empty})
+                    UI.Handler(Main(), "cmdExit_Click")
                     done = True
                 End Sub)
         Dim returned = UI.WaitFor(Function() done, 8000)
