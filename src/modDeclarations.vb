@@ -6,7 +6,7 @@ Imports System.Security.Principal
 
 ''' <summary>
 ''' Program-wide state, the record/field helpers, the grid routines on frmMain1.fgrData and the
-''' account checks. The routines that talk to the unit are in modDeclarations.2.vb.
+''' account checks. The routines that talk to the unit are in modDeclarations.UnitCommands.vb.
 ''' </summary>
 Partial Module modDeclarations
 
