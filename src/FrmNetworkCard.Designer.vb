@@ -25,7 +25,7 @@ Partial Class FrmNetworkCard
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmNetworkCard))
         Me.labelNetworkCard = New System.Windows.Forms.Label
         Me.comboBoxNetworkCards = New System.Windows.Forms.ComboBox
-        Me.buttonApplyBarcodeReaderPort = New System.Windows.Forms.Button
+        Me.buttonApplyNetworkCard = New System.Windows.Forms.Button
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.SuspendLayout()
         '
@@ -47,14 +47,14 @@ Partial Class FrmNetworkCard
         Me.comboBoxNetworkCards.Size = New System.Drawing.Size(494, 22)
         Me.comboBoxNetworkCards.TabIndex = 64
         '
-        'buttonApplyBarcodeReaderPort
+        'buttonApplyNetworkCard
         '
-        Me.buttonApplyBarcodeReaderPort.Location = New System.Drawing.Point(608, 27)
-        Me.buttonApplyBarcodeReaderPort.Name = "buttonApplyBarcodeReaderPort"
-        Me.buttonApplyBarcodeReaderPort.Size = New System.Drawing.Size(75, 23)
-        Me.buttonApplyBarcodeReaderPort.TabIndex = 65
-        Me.buttonApplyBarcodeReaderPort.Text = "Apply"
-        Me.buttonApplyBarcodeReaderPort.UseVisualStyleBackColor = True
+        Me.buttonApplyNetworkCard.Location = New System.Drawing.Point(608, 27)
+        Me.buttonApplyNetworkCard.Name = "buttonApplyNetworkCard"
+        Me.buttonApplyNetworkCard.Size = New System.Drawing.Size(75, 23)
+        Me.buttonApplyNetworkCard.TabIndex = 65
+        Me.buttonApplyNetworkCard.Text = "Apply"
+        Me.buttonApplyNetworkCard.UseVisualStyleBackColor = True
         '
         'MenuStrip1
         '
@@ -69,7 +69,7 @@ Partial Class FrmNetworkCard
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(696, 66)
-        Me.Controls.Add(Me.buttonApplyBarcodeReaderPort)
+        Me.Controls.Add(Me.buttonApplyNetworkCard)
         Me.Controls.Add(Me.comboBoxNetworkCards)
         Me.Controls.Add(Me.labelNetworkCard)
         Me.Controls.Add(Me.MenuStrip1)
@@ -85,6 +85,6 @@ Partial Class FrmNetworkCard
     End Sub
     Private WithEvents labelNetworkCard As System.Windows.Forms.Label
     Private WithEvents comboBoxNetworkCards As System.Windows.Forms.ComboBox
-    Private WithEvents buttonApplyBarcodeReaderPort As System.Windows.Forms.Button
+    Private WithEvents buttonApplyNetworkCard As System.Windows.Forms.Button
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
 End Class

@@ -70,7 +70,7 @@ Dim SettingsFilePath As String
 
     End Sub
 
-    Private Sub buttonApplyBarcodeReaderPort_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles buttonApplyBarcodeReaderPort.Click
+    Private Sub buttonApplyNetworkCard_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles buttonApplyNetworkCard.Click
 
         If comboBoxNetworkCards.SelectedItem Is Nothing Then
             Exit Sub

@@ -74,7 +74,7 @@ Public Class SignInTests
         ConnectTests.Discover(u)
         UI.Handler(Forms.frmDiscover, "cmdNetworkCard_Click")
         Dim card = UI.Run(Function() Forms.FrmNetworkCard)
-        UI.Handler(card, "buttonApplyBarcodeReaderPort_Click")
+        UI.Handler(card, "buttonApplyNetworkCard_Click")
         Assert.NotEqual("NotSet", NICMACsetting)
         Assert.Equal("<NICMAC>" & NICMACsetting, File.ReadAllLines(strSystemPath & "/ctg2a.sys")(1))
         Assert.True(UI.WaitFor(Function() Forms.frmDiscover.cmdConnect.Enabled, 15000))
