@@ -8,7 +8,7 @@ Public Class AnnounceClient
     Private GlobalUDP As UdpState
     Private srSYSFile As System.IO.StreamWriter
     Private MAC_IP_Collection As New Collections.Specialized.NameValueCollection
-    Private MAC_Name_Collection As New Collections.Specialized.NameValueCollection
+    Private MAC_State_Collection As New Collections.Specialized.NameValueCollection
     Private AnnounceTimer As New Timers.Timer
     Private Lock As Boolean = False
     Private DiscoveryTarget As String() = If(Environment.GetEnvironmentVariable("CTG2_DISCOVERY"), "255.255.255.255:30303").Split(":"c)
@@ -117,9 +117,9 @@ Public Class AnnounceClient
             ' and Get would then return both values joined by a comma.
             SyncLock MAC_IP_Collection
                 MAC_IP_Collection.Remove(ReceiveSplit(3))
-                MAC_Name_Collection.Remove(ReceiveSplit(3))
+                MAC_State_Collection.Remove(ReceiveSplit(3))
                 MAC_IP_Collection.Add(ReceiveSplit(3), ReceiveSplit(0))
-                MAC_Name_Collection.Add(ReceiveSplit(3), ReceiveSplit(5))
+                MAC_State_Collection.Add(ReceiveSplit(3), ReceiveSplit(5))
             End SyncLock
             Lock = False
         End If
@@ -173,7 +173,7 @@ Public Class AnnounceClient
         Loop
         Dim WorkString As String
         SyncLock MAC_IP_Collection
-            WorkString = MAC_Name_Collection.Get(MAC_Address)
+            WorkString = MAC_State_Collection.Get(MAC_Address)
         End SyncLock
         If IsNothing(WorkString) Then
             Return False
