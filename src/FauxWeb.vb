@@ -407,7 +407,7 @@ Public Class FauxWeb
         Dim UsernameRealmPasswd As Byte() = New Byte(1) {}
         Dim HA1 As Byte()
         Dim strBuilder As New StringBuilder()
-        Dim Build As String
+        Dim strHA1 As String
         Dim MethodUri() As Byte
         Dim HA2 As Byte()
         Dim strHA2 As String
@@ -430,7 +430,7 @@ Public Class FauxWeb
         Next
 
         'Returns the md5 hash of the Username:Realm:Passwd
-        Build = strBuilder.ToString
+        strHA1 = strBuilder.ToString
 
         'Hash Method:URI
         MethodUri = New Byte(((uri.Length + method.Length) + 1) - 1) {}
@@ -447,7 +447,7 @@ Public Class FauxWeb
         strHA2 = strBuilder.ToString
 
         'Hash HA1:Nonce:HA2
-        StringHA1HA2 = Build & ":" & Nonce & ":" & strHA2
+        StringHA1HA2 = strHA1 & ":" & Nonce & ":" & strHA2
         ' HA1, the nonce and HA2 are hashed as ASCII, so the nonce must be plain ASCII to match
         ' the device's own hash.
         ResponseHash = md5Hash.ComputeHash(System.Text.Encoding.ASCII.GetBytes(StringHA1HA2))
