@@ -100,20 +100,16 @@ Public Class frmUserPass
 		Else
 			sb.Clear
 			Dim UsernameArray() As Byte = Encoding.UTF8.GetBytes(TextBoxUsername.Text)
-			Dim HexString As String
 			For Index As Integer = 0 To UsernameArray.Length - 1
 				sb.Append(UsernameArray(Index).ToString("x2"))
 			Next
-			HexString = sb.ToString
-			NVC.Add("name", HexString)
+			NVC.Add("name", sb.ToString)
 			sb.Clear
 			Dim PasswordArray() As Byte = Encoding.UTF8.GetBytes(TextBoxPassword1.Text)
-			Dim HexString2 As String
 			For Index As Integer = 0 To PasswordArray.Length - 1
 				sb.Append(PasswordArray(Index).ToString("x2"))
 			Next
-			HexString2 = sb.ToString
-			NVC.Add("pass", HexString2)
+			NVC.Add("pass", sb.ToString)
 			
 			Try 
                 results = FWeb.UploadValues(New Uri("http://" & strCTG2Aaddress & ":" & strCTG2AHTTPPort & "/protect/userpass.cgi"), "POST", NVC)
@@ -279,7 +275,6 @@ ErrorHandler:
 
     Private Async Sub frmUserPass_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim client As HttpClient
-        Dim GetNameResponse As Task(Of String)
         Dim NameString As String
         Dim TheLine() As String
         client = New HttpClient()
@@ -289,9 +284,7 @@ ErrorHandler:
 
         'Interrogate CTG-2A for NAME AND MAC
         Try
-            GetNameResponse = client.GetStringAsync(New Uri("http://" & strCTG2Aaddress & ":" & strCTG2AHTTPPort & "/name.xml"))
-
-            NameString = Await GetNameResponse
+            NameString = Await client.GetStringAsync(New Uri("http://" & strCTG2Aaddress & ":" & strCTG2AHTTPPort & "/name.xml"))
             TheLine = NameString.Split(CChar(vbLf))
             For Each oneline As String In TheLine
                 If oneline.StartsWith("<MAC>") Then
@@ -312,8 +305,7 @@ ErrorHandler:
             LabelName.Text = strNAME & " / " & MACaddress.Replace(":", "")
             AllOn()
         Catch ex As Exception
-            Dim msg As String = ex.Message
-            MsgBox(msg)
+            MsgBox(ex.Message)
             AllOn()
         End Try
         
