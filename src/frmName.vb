@@ -13,8 +13,6 @@ Friend Class frmName
 	''' </summary>
 	Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
 		
-		Dim strStoreName As String
-		
 		If Len(txtName.Text) = 0 Then
 			MsgBox("No name entered!")
 			Exit Sub
@@ -26,10 +24,9 @@ Friend Class frmName
 			Exit Sub
 		End If
 		
-		strStoreName = txtName.Text
 		' WriteName reports failure by returning "error", so strUnitName and the main form's unit
 		' name change only on success.
-		If WriteName(strStoreName) = "error" Then
+		If WriteName(txtName.Text) = "error" Then
 			StatusBar1.Items(0).Text = "Write error!"
 			frmMain1.StatusBar1.Items(1).Text = "Sending name error!"
 			MsgBox("Write error!")
@@ -43,11 +40,8 @@ Friend Class frmName
 	End Sub
 	Private Sub frmName_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
-		Dim strUnit As String
-		
-		strUnit = ReadName()
 		' Only the "error" result is checked; the box is filled from strUnitName.
-		If strUnit = "error" Then
+		If ReadName() = "error" Then
 			StatusBar1.Items(0).Text = "Read error!"
 		Else
 			' show the name of the current file
