@@ -4,7 +4,7 @@
 ''' </summary>
 Friend Class FauxComm
     ''' <summary>
-    ''' Nothing is 0 for an Integer, so by default a read waits for just the status byte.
+    ''' By default a read waits for just the status byte.
     ''' </summary>
     Private IInputLen As Integer = Nothing
     Private WithEvents Timer1 As New Timers.Timer

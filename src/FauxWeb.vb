@@ -21,7 +21,6 @@ Public Class FauxWeb
         Timer1 = New System.Timers.Timer
         Timer1.Interval = 1000
         TimerElapsed = False
-        ' AutoReset False makes each timer fire only once per Start.
         Timer1.AutoReset = False
         Timer2 = New System.Timers.Timer
         Timer2.Interval = 500

@@ -212,8 +212,6 @@ Public Class PCsoftwareUpdate
                                 totalBytesRead += bytesRead
 
                                 If totalBytes > 0 Then
-                                    ' The / operator divides as Double and CInt rounds, so 1,000
-                                    ' of 3,000 bytes gives 33.
                                     Dim percentage As Integer = CInt((totalBytesRead * 100L) / totalBytes)
                                     progress?.Invoke(percentage)
                                 End If

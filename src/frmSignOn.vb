@@ -78,7 +78,6 @@ Friend Class frmSignOn
         Timer500mS = New System.Timers.Timer
         Timer500mS.Interval = 500
         Timer500mSElapsed = False
-        ' AutoReset False makes the 500 ms timer fire once per start.
         Timer500mS.AutoReset = False
 
         strCalendarYear = Now.ToString("yyyy", MyCulture)
