@@ -58,7 +58,6 @@ Friend Class NewProgressBar2 : Inherits Control
                 ' Skips the division when Maximum is zero; with either at zero the fill uses
                 ' BackColor, so no bar shows.
                 If (Me.Value <> 0 And Me.Maximum <> 0) Then
-                    ' VB "/" divides as Double: width 200, Value 25, Maximum 100 gives 50.
                     recpg.Width = CInt(recpg.Width * (Me.Value / Me.Maximum))
                     recpg2.Width = CInt(recpg2.Width * (Me.Value / Me.Maximum))
                     samrtBrush = New SolidBrush(Me.ForeColor) ' Change Color

@@ -2,14 +2,7 @@
 Partial Class frmAudio
 	Inherits System.Windows.Forms.Form
     Private components As System.ComponentModel.IContainer
-    ''' <summary>
-    ''' Declared without WithEvents, so no Handles clause can attach to this control; the same holds
-    ''' for the three dialogs declared Public below.
-    ''' </summary>
     Public ToolTip1 As System.Windows.Forms.ToolTip
-    ''' <summary>
-    ''' Public, so code outside the form can reach this dialog directly.
-    ''' </summary>
     Public dlgPrintSelectColor As System.Windows.Forms.ColorDialog
     Public dlgPrintSelectPrint As System.Windows.Forms.PrintDialog
     Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
@@ -36,16 +29,10 @@ Partial Class frmAudio
     Friend WithEvents ProductManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     Private intStart As Integer
-    ''' <summary>
-    ''' Starts as Nothing; comparing it with "" using = is True, but calling a method on it throws.
-    ''' </summary>
     Private strDisplayMode As String
     'Progress bar on Audio form and Radio boxes
     Private memoryImage As Bitmap
 
-    ''' <summary>
-    ''' Starts False, so selection is unlocked when the form opens.
-    ''' </summary>
     Private SelectionLocked As Boolean
 
 #Region "Windows Form Designer generated code "
