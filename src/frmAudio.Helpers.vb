@@ -165,11 +165,9 @@ Partial Friend Class frmAudio
     End Sub
     Private Sub ShowVolumes()
         Dim I As Short
-        Dim strAns As String
         For I = 0 To 13
             If txtMsg(I).Text <> "" Then
-                strAns = GetData(strWaveFiles(I), 6)
-                txtVol(I).Text = strAns
+                txtVol(I).Text = GetData(strWaveFiles(I), 6)
             End If
         Next
     End Sub
@@ -325,9 +323,8 @@ Partial Friend Class frmAudio
                 frmMain1.SaxComm.InputLen = 2
                 'UPGRADE_WARNING: Couldn't resolve default property of object frmMain1.SaxComm.InTimeOut. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                 frmMain1.SaxComm.InTimeOut = 2000
-                Dim arrArray() As Byte = {90, 13}
                 'UPGRADE_WARNING: Couldn't resolve default property of object frmMain1.SaxComm.OutputArray. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-                frmMain1.SaxComm.OutputArray = arrArray
+                frmMain1.SaxComm.OutputArray = New Byte() {90, 13}
                 'UPGRADE_WARNING: Couldn't resolve default property of object frmMain1.SaxComm.Input. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                 strResponse = frmMain1.SaxComm.Input
                 StatusBar1.Items.Item(1).Text = VB.Left(strResponse, 1)

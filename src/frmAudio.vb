@@ -34,7 +34,6 @@ Partial Friend Class frmAudio
         Dim J As Integer
         Dim K As Integer
         Dim L As Integer
-        Dim M As String
         Dim strTmp1 As String
         Dim tmpRateChk As String
         Dim sngDelay As Single
@@ -122,10 +121,9 @@ Partial Friend Class frmAudio
         'Wait here for the last record transmission (just one in this case).
         Do While VB.Left(strData, 10) <> "KKKKKKKKKK" And Len(strData) > 2
 
-            M = VB.Left(strData, 1)
             ' The first character of each record is read as the slot number by its character code.
             ' Only codes 0 to 13 fit the slots this form handles.
-            I = Asc(M)
+            I = Asc(VB.Left(strData, 1))
             strUnitDirectories(I) = strData
 
             'Wait for the next record by sending the "next" command:
@@ -551,12 +549,9 @@ ErrSection:
         Dim I As Integer
         Dim J As Short
         Dim foundwave As String
-        Dim strTmp1 As String
 
         'Trim the possible entry by removing control characters before and after:
-        strTmp1 = Trim_Renamed(txtMsg(intMessageSelection).Text)
-
-        foundwave = strTmp1
+        foundwave = Trim_Renamed(txtMsg(intMessageSelection).Text)
 
         Select Case MsgBox("WARNING: this action will change the volume of all " & Chr(13) & Chr(10) & _
         "events using the highlighted wave files, continue?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Update all events")

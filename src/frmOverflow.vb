@@ -76,9 +76,7 @@ Friend Class frmOverflow
 			Next i
 
 			If blnSlotsInUse Then
-				Dim ButtonPressed As MsgBoxResult
-				ButtonPressed = MsgBox("This will overwrite additional existing messages." & vbNewLine & "Do you wish to continue?", vbYesNo + vbQuestion, "Overwrite Messages")
-				If ButtonPressed <> MsgBoxResult.Yes Then
+				If MsgBox("This will overwrite additional existing messages." & vbNewLine & "Do you wish to continue?", vbYesNo + vbQuestion, "Overwrite Messages") <> MsgBoxResult.Yes Then
 					Return False
 				Else
 					Return True
