@@ -320,18 +320,18 @@ Partial Friend Class frmAudio
 
     Private Sub mnuFileOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileOpen.Click
         Dim I As Short
-        Dim X As Scripting.FileSystemObject
-        Dim Y As Scripting.TextStream
+        Dim fs As Scripting.FileSystemObject
+        Dim ts As Scripting.TextStream
         On Error GoTo ErrorOpen
-        X = New Scripting.FileSystemObject
-        Y = X.OpenTextFile(strFilePath, Scripting.IOMode.ForReading, False, Scripting.Tristate.TristateFalse)
+        fs = New Scripting.FileSystemObject
+        ts = fs.OpenTextFile(strFilePath, Scripting.IOMode.ForReading, False, Scripting.Tristate.TristateFalse)
         For I = 1 To 7
-            Y.ReadLine()
+            ts.ReadLine()
         Next I
         For I = 0 To 13
-            strWaveFiles(I) = Y.ReadLine
+            strWaveFiles(I) = ts.ReadLine
         Next I
-        Y.Close()
+        ts.Close()
         ShowWaveFiles()
         ShowVolume()
         StatusBar1.Items.Item(1).Text = "File data displayed"

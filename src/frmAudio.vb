@@ -28,8 +28,8 @@ Partial Friend Class frmAudio
     Private Sub cmdDirectory_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDirectory.Click
 
         Dim strTrash As String
-        Dim X As FileSystemObject
-        Dim Y As Scripting.TextStream
+        Dim fs As FileSystemObject
+        Dim ts As Scripting.TextStream
         Dim I As Short
         Dim J As Integer
         Dim K As Integer
@@ -45,25 +45,25 @@ Partial Friend Class frmAudio
         On Error GoTo ErrSection
         'Read in the data records from Data.AT file, frmAudio is the only one that can do it since it is
         'the only one that can reload the MDB file from a .AT file.
-        X = New Scripting.FileSystemObject
+        fs = New Scripting.FileSystemObject
 
         ' Any error from here on, including reading past the end of a file with fewer than 21
         ' lines, goes to ErrSection.
-        Y = X.OpenTextFile(strFilePath, Scripting.IOMode.ForReading, False, Scripting.Tristate.TristateFalse)
+        ts = fs.OpenTextFile(strFilePath, Scripting.IOMode.ForReading, False, Scripting.Tristate.TristateFalse)
 
         'Skip first 7 header records to speed up this process:
         For I = 1 To 7
             ' The first 7 lines are header lines. The next 14 lines are one data line for each
             ' slot, 0 to 13.
-            strTrash = Y.ReadLine
+            strTrash = ts.ReadLine
         Next I
 
         For I = 0 To 13
-            strStack(I) = Y.ReadLine
+            strStack(I) = ts.ReadLine
         Next I
 
-        Y.Close()
-        X = Nothing
+        ts.Close()
+        fs = Nothing
 
         StatusBar1.Items.Item(1).Text = "Loading Directory - - -"
 
@@ -539,7 +539,7 @@ Partial Friend Class frmAudio
 ErrSection:
 
         MsgBox("File error!")
-        If Not Y Is Nothing Then Y.Close()
+        If Not ts Is Nothing Then ts.Close()
         Call AllOn()
 
     End Sub
