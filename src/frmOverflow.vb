@@ -201,18 +201,18 @@ Friend Class frmOverflow
 	Public Sub mnuHelpHelp_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles InstructionsToolStripMenuItem.Click
 		' If Process.Start fails, for example when the file is missing, a message is shown
 		' instead.
-		On Error GoTo L0
+		On Error GoTo NoHelp
 		Process.Start(My.Application.Info.DirectoryPath & "\help.pdf")
 		Exit Sub
-L0:
+NoHelp:
 		MsgBox("No Instructions Available!", MsgBoxStyle.OkOnly)
 	End Sub
 
 	Public Sub mnuHelpTP_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles ProductManualToolStripMenuItem.Click
-		On Error GoTo L0
+		On Error GoTo NoManual
 		Process.Start(My.Application.Info.DirectoryPath & "\CTG-2A.pdf")
 		Exit Sub
-L0:
+NoManual:
 		MsgBox("Product Manual Not Available!", MsgBoxStyle.OkOnly)
 	End Sub
 End Class
