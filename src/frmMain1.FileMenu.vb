@@ -221,7 +221,6 @@ Partial Friend Class frmMain1
 
         ' 256 * 2304 = 589,824 bytes.
         lngSlotSize = 256 * 2304       'USB fixed slot size in bytes
-        ' Upper bound 5 gives six bytes, indices 0 to 5.
         ReDim byt64MACaddress(5)
         Timer6.Enabled = True
 
@@ -488,7 +487,7 @@ ErrHandler:
         'Print the data
         strLine = String.Empty
         ' Lines that fit below the headings, minus one because every record is preceded by a
-        ' newline. Option Strict Off rounds the Single result to Integer.
+        ' newline.
         linesPerPage = (e.MarginBounds.Height - yPos) / printFont.GetHeight - 1 'how many lines
         ' Compares the lines that fit against the records still to print. Example: 100 records and
         ' 60 lines per page. Page 1 prints records 0-59 and leaves LastLinePrinted at 59. Page 2

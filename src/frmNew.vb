@@ -246,7 +246,6 @@ Friend Class frmNew
             MsgBox("Must Enter a Title!")
         End If
 
-        ' This stops the normal path from falling into errorhandler.
         Exit Sub
 
 errorhandler: 
