@@ -376,7 +376,6 @@ Err_Renamed:
 
     Private Sub printDocument2_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
         Dim intCtr As Short
-        Dim strBuffer As String
         Dim fltLeft As Single
         Dim fltTop As Single
         Dim fltMore As Single
@@ -410,8 +409,7 @@ Err_Renamed:
             e.HasMorePages = False
         End If
         For intCtr = LastLinePrinted + 1 To lastLineToPrint
-            strBuffer = Me.lstConflicts.Items(intCtr).ToString()
-            s &= vbCrLf & strBuffer
+            s &= vbCrLf & Me.lstConflicts.Items(intCtr).ToString()
         Next intCtr
 
         If e.HasMorePages Then

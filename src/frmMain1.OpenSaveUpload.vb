@@ -148,8 +148,7 @@ Partial Friend Class frmMain1
             On Error Resume Next
             If IsAdmin And strFilePath <> "" Then
                 'Grant the Users group modify rights to allow saves
-                Dim FileName = strFilePath
-                Dim FileInfoObj = New FileInfo(FileName)
+                Dim FileInfoObj = New FileInfo(strFilePath)
                 Dim FileSecurity = FileInfoObj.GetAccessControl()
                 Dim SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.BuiltinUsersSid, Nothing)
                 FileSecurity.AddAccessRule(New FileSystemAccessRule(SecurityIdentifier, FileSystemRights.Modify, AccessControlType.Allow))
@@ -405,7 +404,6 @@ ErrorHandler:
     ''' </summary>
     Private Sub frmMain1_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo ErrorHandler
-        Dim strIntMux As String
         ' This skips every prompt and ends the process at once.
         If blnSkipUnload Then
             If SaxComm.PortOpen = True Then SaxComm.PortOpen = False
@@ -450,8 +448,7 @@ ErrorHandler:
                 End Select
             End If
             If SaxComm.PortOpen = True Then
-                strIntMux = "main"
-                MuxSet(strIntMux)
+                MuxSet("main")
                 ' Timer4's tick only disables it, so this loop pauses for one Timer4 interval
                 ' after MuxSet before the command is sent.
                 Timer4.Enabled = True
@@ -591,9 +588,7 @@ ErrorHandler:
             strRecords(intRecCount) = ""
             'Must do a wavefiles check
             If strConnectStatus = "connected" Then
-                Dim strWaveCheck As String
-                strWaveCheck = WaveFileCheck(False)
-                If strWaveCheck = "bad" Then
+                If WaveFileCheck(False) = "bad" Then
                     MsgBox("WARNING: Some Wave Files are not in the CTG-2A," & vbCrLf & "        go to the Audio Screen for loading!")
 
                     frmMissing.Show()
@@ -636,10 +631,8 @@ ErrorHandler:
 
                             Case MsgBoxResult.Yes
                                 Dim strNewName = Microsoft.VisualBasic.Left(dlgFileOpen.SafeFileName, Len(dlgFileOpen.SafeFileName) - 4)
-                                Dim tempName
                                 ' The local names change only after the unit accepts the new name.
-                                tempName = WriteName(strNewName)
-                                If tempName = "error" Then
+                                If WriteName(strNewName) = "error" Then
                                     StatusBar1.Items(1).Text = "Error writing name!"
                                 Else
                                     strUnitName = Microsoft.VisualBasic.Left(dlgFileOpen.SafeFileName, Len(dlgFileOpen.SafeFileName) - 4)
@@ -661,9 +654,7 @@ ErrorHandler:
 
                     ' With no unit name yet, the file name is written to the unit without asking.
                     Dim strNewName = Microsoft.VisualBasic.Left(dlgFileOpen.SafeFileName, Len(dlgFileOpen.SafeFileName) - 4)
-                    Dim tempName
-                    tempName = WriteName(strNewName)
-                    If tempName = "error" Then
+                    If WriteName(strNewName) = "error" Then
                         StatusBar1.Items(1).Text = "Error writing name!"
                     Else
 

@@ -341,9 +341,7 @@ Open_data_files:
         Dim objWriter As System.IO.StreamWriter
         Try
             objWriter = New System.IO.StreamWriter(strSystemPath & "\Contoso High School.dat", False)
-            Dim scan_upperlim As Short
-            scan_upperlim = indext
-            For indexk = 0 To scan_upperlim
+            For indexk = 0 To indext
                 found = CShort(InStr(1, strStack(CInt(indexk)), "$$$", CompareMethod.Binary))
                 If found Then
                     If Not found = 1 Then
@@ -379,9 +377,7 @@ Open_data_files:
 
         Try
             objWriter = New System.IO.StreamWriter(strSystemPath & "\Contoso Business.dat", False)
-            Dim scan_upperlim As Short
-            scan_upperlim = indext
-            For indexk = 0 To scan_upperlim
+            For indexk = 0 To indext
                 found = CShort(InStr(1, strStack(CInt(indexk)), "$$$", CompareMethod.Binary))
                 If found Then
                     If Not found = 1 Then
