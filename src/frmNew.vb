@@ -33,8 +33,7 @@ Friend Class frmNew
 			strFilePath = strSystemPath & "\" & txtTitle.Text & ".dat"
 			strShortFileName = txtTitle.Text
 			
-			' A CheckState of 1 means Checked.
-			If chkClear.CheckState = 1 Then
+			If chkClear.CheckState = CheckState.Checked Then
 				ClearDisplay()
                 frmMain1.fgrData.Col = 0
 				'Initialise the display window
@@ -214,7 +213,7 @@ Friend Class frmNew
 
             ' The reminder shows only when clearing and the No branch did not reload from the
             ' unit.
-            If chkClear.CheckState = 1 And Not bolNew Then
+            If chkClear.CheckState = CheckState.Checked And Not bolNew Then
                 MsgBox("Click on the Audio button to clear any wave files")
             End If
 
