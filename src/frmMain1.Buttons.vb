@@ -132,15 +132,15 @@ Leave:
                         ' file.
                         strSecurityCode = SecRead(LineInput(2))
                         strACTnumber = LineInput(2)
-                        Dim colon = 0
+                        Dim tabCount = 0
                         For Each character In strACTnumber
                             If character = vbTab Then
-                                colon += 1
+                                tabCount += 1
                             End If
                         Next
 
                         'if the host name and port are missing, add the default ones
-                        If colon < 4 Then
+                        If tabCount < 4 Then
                             strACTnumber = strACTnumber & vbTab & "0.vendor.pool.ntp.example" & vbTab & "123"
                         End If
 

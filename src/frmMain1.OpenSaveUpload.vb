@@ -26,7 +26,7 @@ Partial Friend Class frmMain1
     End Sub
 
     ''' <summary>
-    ''' Used only as a delay; see the wait loop in frmMain1_FormClosed.
+    ''' Used only as a delay; see the wait loop in frmMain1_FormClosing.
     ''' </summary>
     Private Sub Timer4_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer4.Tick
         Timer4.Enabled = False
@@ -249,8 +249,8 @@ ErrorHandler:
     ''' </summary>
     Private Function CompareEvents(ByRef strOne As String, ByRef strTwo As String) As String
         Dim strData1 As String, strData2 As String, intOne As Short
-        Dim intTwo As Short, intPos As Short, strDate1 As Date, strDate2 As Date
-        Dim strTime1 As Date, strTime2 As Date
+        Dim intTwo As Short, intPos As Short, datDate1 As Date, datDate2 As Date
+        Dim datTime1 As Date, datTime2 As Date
 
         strData1 = GetData(strOne, 1)
         intPos = InStr(1, strData1, "-") - 1
@@ -323,10 +323,10 @@ ErrorHandler:
                     ' When both values match, the earlier date in field 3 wins, and equal dates
                     ' give strTwo. Dates must be in M/d/yyyy form.
                     strData1 = GetData(strOne, 3)
-                    strDate1 = Date.ParseExact(strData1, "M/d/yyyy", MyCulture)
+                    datDate1 = Date.ParseExact(strData1, "M/d/yyyy", MyCulture)
                     strData2 = GetData(strTwo, 3)
-                    strDate2 = Date.ParseExact(strData2, "M/d/yyyy", MyCulture)
-                    If strDate1 < strDate2 Then
+                    datDate2 = Date.ParseExact(strData2, "M/d/yyyy", MyCulture)
+                    If datDate1 < datDate2 Then
                         CompareEvents = strOne
                         Exit Function
                     Else
@@ -340,12 +340,12 @@ ErrorHandler:
                 ' Ties go to strTwo.
                 strData1 = GetData(strOne, 3)
                 If strData1 <> "" Then
-                    strDate1 = Date.ParseExact(strData1, "M/d/yyyy", MyCulture)
+                    datDate1 = Date.ParseExact(strData1, "M/d/yyyy", MyCulture)
                     strData2 = GetData(strTwo, 3)
                     If strData2 <> "" Then
-                        strDate2 = Date.ParseExact(strData2, "M/d/yyyy", MyCulture)
-                        If strDate1 <> strDate2 Then
-                            If strDate1 > strDate2 Then
+                        datDate2 = Date.ParseExact(strData2, "M/d/yyyy", MyCulture)
+                        If datDate1 <> datDate2 Then
+                            If datDate1 > datDate2 Then
                                 CompareEvents = strTwo
                                 Exit Function
                             Else
@@ -354,10 +354,10 @@ ErrorHandler:
                             End If
                         Else
                             strData1 = GetData(strOne, 6)
-                            strDate1 = Date.ParseExact(strData1, "h:mm tt", MyCulture)
+                            datDate1 = Date.ParseExact(strData1, "h:mm tt", MyCulture)
                             strData2 = GetData(strTwo, 6)
-                            strDate2 = Date.ParseExact(strData2, "h:mm tt", MyCulture)
-                            If strDate1 < strDate2 Then
+                            datDate2 = Date.ParseExact(strData2, "h:mm tt", MyCulture)
+                            If datDate1 < datDate2 Then
                                 CompareEvents = strOne
                                 Exit Function
                             Else
@@ -374,10 +374,10 @@ ErrorHandler:
                     strData2 = GetData(strTwo, 3)
                     If strData2 = "" Then
                         strData1 = GetData(strOne, 6)
-                        strTime1 = Date.ParseExact(strData1, "h:mm tt", MyCulture)
+                        datTime1 = Date.ParseExact(strData1, "h:mm tt", MyCulture)
                         strData2 = GetData(strTwo, 6)
-                        strTime2 = Date.ParseExact(strData2, "h:mm tt", MyCulture)
-                        If strTime1 < strTime2 Then
+                        datTime2 = Date.ParseExact(strData2, "h:mm tt", MyCulture)
+                        If datTime1 < datTime2 Then
                             CompareEvents = strOne
                             Exit Function
                         Else
@@ -402,7 +402,7 @@ ErrorHandler:
     ''' If the user cancels, eventArgs.Cancel must be set before Exit Sub, or the form still closes.
     ''' Every path that lets the close continue ends the process with End.
     ''' </summary>
-    Private Sub frmMain1_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMain1_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo ErrorHandler
         ' This skips every prompt and ends the process at once.
         If blnSkipUnload Then

@@ -407,22 +407,22 @@ Open_data_files:
                 Dim fInfo As New IO.FileInfo(strSystemPath & "\Contoso High School.dat")
                 Dim fSecurity As System.Security.AccessControl.FileSecurity = fInfo.GetAccessControl()
                 ' Add the FileSystemAccessRule to the security settings. 
-                Dim everyoneSID As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
-                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                Dim usersSID As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(usersSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
                 'Set the new access settings.
                 fSecurity.SetAccessRuleProtection(False, True)
                 fInfo.SetAccessControl(fSecurity)
 
                 fInfo = New IO.FileInfo(strSystemPath & "\ctg2a.sys")
                 fSecurity = fInfo.GetAccessControl()
-                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(usersSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
                 'Set the new access settings.
                 fSecurity.SetAccessRuleProtection(False, True)
                 fInfo.SetAccessControl(fSecurity)
 
                 fInfo = New IO.FileInfo(strSystemPath & "\Contoso Business.dat")
                 fSecurity = fInfo.GetAccessControl()
-                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyoneSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                fSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(usersSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
                 'Set the new access settings.
                 fSecurity.SetAccessRuleProtection(False, True)
                 fInfo.SetAccessControl(fSecurity)

@@ -230,9 +230,9 @@ Friend Class frmNew
 				Dim FileInfo As New FileInfo(strFilePath)
 				Dim FileSecurity As System.Security.AccessControl.FileSecurity = FileInfo.GetAccessControl()
 				
-                Dim everyone As New System.Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+                Dim usersSID As New System.Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
                 ' When running as admin, the Users group may also change the new file.
-                FileSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(everyone, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                FileSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(usersSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
                 ' The inherited rules stay.
                 FileSecurity.SetAccessRuleProtection(False, True)
 				
@@ -281,7 +281,7 @@ errorhandler:
         Dim A As String
         Dim y As Integer
         Dim rate As Integer
-        Dim strLength As Integer, strLength2 As Integer
+        Dim intLength As Integer, intLength2 As Integer
         Dim N As String
         Dim strTrim As String
 
@@ -292,8 +292,8 @@ errorhandler:
                 N = Trim_Renamed(strTrim)
                 strStack(x) = N & ".wav"
                 strStack(x) = strStack(x) & vbTab & x & vbTab
-                strLength = GetLength(x)
-                strStack(x) = strStack(x) & strLength & vbTab & "0" & vbTab
+                intLength = GetLength(x)
+                strStack(x) = strStack(x) & intLength & vbTab & "0" & vbTab
                 rate = GetRate(x)
                 strStack(x) = strStack(x) & rate & vbTab
                 strStack(x) = strStack(x) & "15"
@@ -304,15 +304,15 @@ errorhandler:
         For x = 0 To 13
             If Not strUnitDirectories(x) = "" Then
                 A = strUnitDirectories(x)
-                strLength = GetLength(x)
-                strLength2 = strLength
+                intLength = GetLength(x)
+                intLength2 = intLength
                 rate = GetRate(x)
                 q = x
-                y = strLength2
+                y = intLength2
                 ' A file longer than lngSlotSize spills into the following slots. Each pass takes
                 ' one slot off the remaining length, and the run stops at slot 13. The file's own
                 ' slot is always filled, even when its length is 0.
-                Do While (strLength2 > 0 Or q = x) And q < 14
+                Do While (intLength2 > 0 Or q = x) And q < 14
                     Application.DoEvents()
                     If q = x Then
                         strWaveFiles(q) = strStack(x) 'first file correct
@@ -326,7 +326,7 @@ errorhandler:
                         strWaveFiles(q) = strWaveFiles(q) & vbTab & rate & vbTab & GetData(strStack(x), 6)
                     End If
                     q = q + 1
-                    strLength2 = strLength2 - lngSlotSize
+                    intLength2 = intLength2 - lngSlotSize
                 Loop
                 q = q - 1
                 ' Setting x to the last slot used lets Next resume after the continuation slots.
