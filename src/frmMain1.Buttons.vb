@@ -4,7 +4,7 @@ Option Explicit On
 Imports System.Environment
 Imports VB = Microsoft.VisualBasic
 Imports System.Windows.Forms
-Imports CTG2.FileIO
+Imports Microsoft.VisualBasic.FileIO
 Imports System.IO
 
 Partial Friend Class frmMain1
