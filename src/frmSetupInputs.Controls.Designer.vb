@@ -5,17 +5,9 @@ Partial Friend Class frmSetupInputs
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
 	Inherits System.Windows.Forms.Form
-	''' <summary>
-	''' The _1 suffix marks a second trigger channel. The array index comes from SetIndex, not the
-	''' name, so renaming a control leaves its index unchanged.
-	''' </summary>
 	Public WithEvents _lblRepeat_1 As System.Windows.Forms.Label
 	Public WithEvents _fraTrigger1_1 As System.Windows.Forms.GroupBox
 	Public WithEvents cmdClose As System.Windows.Forms.Button
-	''' <summary>
-	''' A Handles clause needs its field declared WithEvents, so removing WithEvents breaks any
-	''' handler wired this way at compile time.
-	''' </summary>
 	Public WithEvents _cmbMode_0 As System.Windows.Forms.ComboBox
 	Public WithEvents _cmbTrigMode_0 As System.Windows.Forms.ComboBox
 	Public WithEvents _cmbVolume_0 As System.Windows.Forms.ComboBox

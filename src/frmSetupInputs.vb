@@ -11,13 +11,7 @@
     Friend WithEvents TimerTriggerRefresh As System.Windows.Forms.Timer
     Friend WithEvents TimerScreenCapture As System.Windows.Forms.Timer
 #End Region
-        ''' <summary>
-        ''' Dim at class level declares a Private field, the same access as the two fields below.
-        ''' </summary>
         Dim memoryImage As Bitmap
-        ''' <summary>
-        ''' Like every Boolean field, these start as False until code sets them.
-        ''' </summary>
         Private bolUploadWasClicked As Boolean
         Private TriggerRefreshIsEnabled As Boolean
 
