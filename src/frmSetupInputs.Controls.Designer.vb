@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Friend Class frmSetupInputs
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
 	Inherits System.Windows.Forms.Form
 	Public WithEvents _lblRepeat_1 As System.Windows.Forms.Label
 	Public WithEvents _fraTrigger1_1 As System.Windows.Forms.GroupBox
