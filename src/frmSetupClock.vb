@@ -275,7 +275,7 @@ err_Renamed:
             ' Derives mask from the trim register. With bit 0x20 set it is 31 minus the low five
             ' bits; otherwise it is the low five bits plus 32. For example, 0x25 gives 26 and 0x05
             ' gives 37. It is only computed when the reply starts with a backslash.
-            mask = CShort(I And &H20S)
+            mask = I And &H20S
             If mask Then
                 mask = 31 - (I And &H1FS)
             Else
@@ -1013,7 +1013,7 @@ ReadNTPaddress: 'If the saved settings don't include the time server settings, a
         ' Counts tab separators. A file written without time server fields gets the default server
         ' and port 123 appended.
         For Each letter As Char In strACTnumber
-            If letter = CChar(Chr(9)) Then
+            If letter = Chr(9) Then
                 count += 1
             End If
         Next
