@@ -179,7 +179,7 @@ Partial Friend Class frmSetupInputs
 
         intTab = 0
         For Each strTemp In strACTnumber
-            If CStr(strTemp) = vbTab Then
+            If strTemp = vbTab Then
                 intTab = intTab + 1
             End If
         Next strTemp
