@@ -426,7 +426,7 @@ err_Renamed:
         ' Field 2 is left empty, and fields 5 to 8 are carried over unchanged. cmdSend_Click
         ' treats a field 5 equal to a single space as missing Daylight Saving Time dates.
         strTimeBase = cmbTimeBase.Text & Chr(9) & Chr(9) & cmbTimeZone.Text & Chr(9) & strDSTenabled & Chr(9) & GetData(strTimeBase, 5) & Chr(9) & GetData(strTimeBase, 6) & Chr(9) & GetData(strTimeBase, 7) & Chr(9) & GetData(strTimeBase, 8)
-        On Error GoTo L0
+        On Error GoTo WriteError
         If bolReadOnly = True Then
             ' An upload also calls this routine; the read-only message is shown only for a direct
             ' save.
@@ -480,7 +480,7 @@ err_Renamed:
             End If
         End If
         Exit Sub
-L0:
+WriteError:
         ' Any file error closes handle 2 and reports on the status bar; the saved flag is left
         ' unchanged.
         FileClose(2)
@@ -1342,7 +1342,7 @@ screenerror:
         Dim TimeServer As String = server
 
         ' NTP port
-        Dim TCPport As Int32 = Port
+        Dim NTPport As Int32 = Port
 
         ' NTP packet buffer, used for both the request and the reply
         Dim rcvbuf() As Byte = New Byte(47) {}
@@ -1357,7 +1357,7 @@ screenerror:
             addr = System.Net.Dns.GetHostEntry(TimeServer).AddressList
 
             ' Send the request to the first address of the time server.
-            Dim ipEndPoint As System.Net.IPEndPoint = New System.Net.IPEndPoint(addr(0), TCPport)
+            Dim ipEndPoint As System.Net.IPEndPoint = New System.Net.IPEndPoint(addr(0), NTPport)
 
             ' Create a new UDP socket.
             sock = New System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Dgram, System.Net.Sockets.ProtocolType.Udp)
