@@ -312,7 +312,6 @@ err_Renamed:
     End Sub
     Private Sub cmdRecv_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdRecv.Click
         Dim dtNTPservertime As Date
-        Dim blnNTPserverResponsive As Int32 : blnNTPserverResponsive = 0
         If IsAdmin = False Then
             ToolTip1.SetToolTip(cmdPCsettings, "This function requires the program be run as Administrator")
             cmdPCsettings.Enabled = False
