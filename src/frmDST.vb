@@ -88,8 +88,8 @@ Friend Class frmDST
             If IsAdmin And strFilePath <> "" Then
                 Dim fi As IO.FileInfo = New IO.FileInfo(strFilePath)
                 Dim fileAcl As System.Security.AccessControl.FileSecurity = fi.GetAccessControl()
-                Dim usersSid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
-                Dim fsar As System.Security.AccessControl.FileSystemAccessRule = New System.Security.AccessControl.FileSystemAccessRule(usersSid, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow)
+                Dim usersSID As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+                Dim fsar As System.Security.AccessControl.FileSystemAccessRule = New System.Security.AccessControl.FileSystemAccessRule(usersSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow)
                 fileAcl.AddAccessRule(fsar)
                 fileAcl.SetAccessRuleProtection(False, True)
                 fi.SetAccessControl(fileAcl)

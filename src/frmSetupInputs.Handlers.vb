@@ -226,8 +226,8 @@ Partial Friend Class frmSetupInputs
                     Dim fileInfo As New System.IO.FileInfo(strFilePath)
 
                     Dim fileSecurity As System.Security.AccessControl.FileSecurity = fileInfo.GetAccessControl()
-                    Dim usersSid As System.Security.Principal.SecurityIdentifier = New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
-                    fileSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(usersSid, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
+                    Dim usersSID As System.Security.Principal.SecurityIdentifier = New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.BuiltinUsersSid, Nothing)
+                    fileSecurity.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(usersSID, System.Security.AccessControl.FileSystemRights.Modify, System.Security.AccessControl.AccessControlType.Allow))
                     fileSecurity.SetAccessRuleProtection(False, True)
 
                     fileInfo.SetAccessControl(fileSecurity)
