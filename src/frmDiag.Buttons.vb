@@ -206,9 +206,6 @@ ErrorOpen:
         Me.Close()
     End Sub
 
-    ''' <summary>
-    ''' End stops the process at once, so FormClosing handlers of open forms do not run.
-    ''' </summary>
     Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click, mnuFileExit.Click
         'Exit the application
         End

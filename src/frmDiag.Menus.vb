@@ -506,8 +506,7 @@ ErrHandler:
             frmMain1.SaxComm.OutputArray = New Byte() {165, 13}
             strData = frmMain1.SaxComm.Input
             blnSwitchError = False
-            ' Select Case does not fall through. An empty reply, "S" or "K" is accepted with no
-            ' error, and only "U" means busy.
+            ' An empty reply, "S" or "K" is accepted with no error, and only "U" means busy.
             Select Case strData
                 Case ""
                 Case "S" & vbCr
