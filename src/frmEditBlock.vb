@@ -65,8 +65,7 @@ Friend Class frmEditBlock
 			For j = 1 To 16
 				frmMain1.fgrData.Col = j
 				frmMain1.fgrData.Text = ""
-				' The system window colour removes the selection highlight (Mono's FromOle reads the
-				' code's OLE &H80000005 as RGB 5, 0, 0).
+				' The system window colour removes the selection highlight.
 				frmMain1.fgrData.CellBackColor = System.Drawing.SystemColors.Window
 			Next 
 		Next 
