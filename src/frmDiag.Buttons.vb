@@ -391,8 +391,7 @@ ErrorOpen:
                     Else
                         Dim n As Integer
                         strMsg2.Clear()
-                        Dim totalBytesThisMess As Integer = SingleByteIn
-                        For n = 0 To totalBytesThisMess - 1
+                        For n = 0 To SingleByteIn - 1
                             strMsg2.Append(msgFromSerialPort(n).ToString("X2") & " ")
                         Next
                         strExByteThisMsg = strMsg2.ToString
@@ -517,16 +516,14 @@ ErrorOpen:
     End Sub
 
     Private Sub cmdWriteRam_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdWriteRAM.Click
-        Dim bytAddr As Integer, ByteChksum As Byte, strData As String, strTemp As String
+        Dim bytAddr As Integer, ByteChksum As Byte, strData As String
 
         AllOff()
         lblStatus.Text = ""
 
         bytAddr = 171
-        strTemp = txtEEdata.Text
-        bytAddr = bytAddr + Convert(strTemp)
-        strTemp = txtAddr.Text
-        bytAddr = bytAddr + Convert(strTemp)
+        bytAddr = bytAddr + Convert(txtEEdata.Text)
+        bytAddr = bytAddr + Convert(txtAddr.Text)
         ' bytAddr already holds 170+1 plus the data and the address. Data 0x10 at address 0x20
         ' gives 232, so 24 is sent.
         ByteChksum = (bytAddr + 13) Mod 256

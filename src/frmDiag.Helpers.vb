@@ -282,7 +282,6 @@ Partial Friend Class frmDiag
         ' byte.
         bytComplement = (256 - bytComplement) Mod 256
         Dim strDecoded As String
-        Dim strDecodedDec As String
         Dim strOutput As String
         frmMain1.SaxComm.InputLen = 4
         frmMain1.SaxComm.InTimeOut = 1000 'increased from 250
@@ -293,11 +292,10 @@ Partial Friend Class frmDiag
         If Strings.Left(strDecoded, 1) <> "[" OrElse Len(strDecoded) < 2 Then
             MsgBox("ERROR on PortB read")
         Else
-            strDecodedDec = Mid(strDecoded, 2, 1)
             ' Code page 28591 maps each character back to the byte of the same value, so the
             ' status byte arrives unchanged, 0 to 255. The reply needs at least two characters for
             ' this index to exist.
-            Int11 = System.Text.Encoding.GetEncoding(28591).GetBytes(strDecodedDec)(0)
+            Int11 = System.Text.Encoding.GetEncoding(28591).GetBytes(Mid(strDecoded, 2, 1))(0)
             ' Bits 0 to 3 are triggers 1 to 4, and a set bit reads Open. For &H05, triggers 1 and
             ' 3 are Open and 2 and 4 are Closed. The upper four bits are ignored.
             If (Int11 And 1) Then

@@ -114,7 +114,6 @@ Partial Friend Class frmDiag
         Dim TopMargin As Single
         Dim UpperMargin As Single
         Dim LineToPrint As Integer
-        Dim InputLine As String
         Dim DataArray() As String
         Dim i As Short
         Dim TotalLines As Integer
@@ -146,8 +145,7 @@ Partial Friend Class frmDiag
         ' LastLinePrinted carries over between PrintPage calls. It is set to -1 after the last
         ' page, so the next job starts at index 0.
         For i = LastLinePrinted + 1 To LastLineToPrint
-            InputLine = DataArray(i)
-            CloseString &= InputLine
+            CloseString &= DataArray(i)
         Next i
         If e.HasMorePages Then
             LastLinePrinted = LastLineToPrint
