@@ -6,21 +6,21 @@ Partial Friend Class frmDiag
     Inherits System.Windows.Forms.Form
 
     Private Sub cmbAnalog_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbAnalog.SelectedIndexChanged
-        Dim LocalInt1 As Short
-        Dim LocalStr2 As String
+        Dim intValue As Short
+        Dim strHex As String
         If cmbAnalog.Enabled Then
             'Called when the user selects an item
             SkipAllOn = True
             AllOff()
 
             'Computer the analog value byte
-            LocalInt1 = Val(VB.Right(cmbAnalog.Text, Len(cmbAnalog.Text) - 1))
+            intValue = Val(VB.Right(cmbAnalog.Text, Len(cmbAnalog.Text) - 1))
             ' A leading "+" sets bit 7, so bit 7 carries the sign and the lower bits carry the
             ' magnitude. "+5" becomes 133 ("85") and "-5" stays 5 ("05").
-            If VB.Left(cmbAnalog.Text, 1) = "+" Then LocalInt1 = LocalInt1 + 128
-            LocalStr2 = Hex(LocalInt1)
-            If Len(LocalStr2) = 1 Then LocalStr2 = "0" & LocalStr2
-            txtEEdata.Text = LocalStr2
+            If VB.Left(cmbAnalog.Text, 1) = "+" Then intValue = intValue + 128
+            strHex = Hex(intValue)
+            If Len(strHex) = 1 Then strHex = "0" & strHex
+            txtEEdata.Text = strHex
 
             'Program it into the EEPROM
             optSelect(0).Checked = True
@@ -41,25 +41,25 @@ Partial Friend Class frmDiag
     End Sub
 
     Private Sub cmbDigital_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbDigital.SelectedIndexChanged
-        Dim LocalInt1 As Short
-        Dim LocalStr2 As String
+        Dim intValue As Short
+        Dim strHex As String
         If cmbDigital.Enabled Then
             'Called when the user selects an item
             AllOff()
             SkipAllOn = True
 
             'Compute the digital value byte
-            LocalInt1 = Val(VB.Right(cmbDigital.Text, Len(cmbDigital.Text) - 1))
+            intValue = Val(VB.Right(cmbDigital.Text, Len(cmbDigital.Text) - 1))
             'The digital value is 6 bits from 0-64.
             'Values from 0-31 are negative, and 32-64 are positive.
-            LocalInt1 = LocalInt1 + 64
+            intValue = intValue + 64
             ' Bit 6 is always set and bit 5 holds the sign. "-5" becomes 69 ("45") and "+5"
             ' becomes 101 ("65").
-            If VB.Left(cmbDigital.Text, 1) = "+" Then LocalInt1 = LocalInt1 + 32
+            If VB.Left(cmbDigital.Text, 1) = "+" Then intValue = intValue + 32
 
-            LocalStr2 = Hex(LocalInt1)
-            If Len(LocalStr2) = 1 Then LocalStr2 = "0" & LocalStr2
-            txtEEdata.Text = LocalStr2
+            strHex = Hex(intValue)
+            If Len(strHex) = 1 Then strHex = "0" & strHex
+            txtEEdata.Text = strHex
 
             optSelect(0).Checked = True
             txtAddr.Text = "F4"
@@ -258,7 +258,7 @@ ErrorOpen:
     ''' shows them as a hex dump of 16 bytes per line.
     ''' </summary>
     Private Sub cmdRead_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRead.Click
-        Dim intAddr As Integer, intCount As Integer, intByte As Integer, TWp As String = "", TxtLine As String
+        Dim intAddr As Integer, intCount As Integer, intByte As Integer, strBytes As String = "", TxtLine As String
 
         AllOff()
         txtData.Text = ""
@@ -282,12 +282,12 @@ ErrorOpen:
                 lblStatus.Text = "Error!"
                 Exit Sub
             End If
-            TWp = TWp & Mid(strData, 2, 64)
+            strBytes = strBytes & Mid(strData, 2, 64)
         Next intCount
-        For intCount = 0 To Len(TWp) \ 16 - 1
+        For intCount = 0 To Len(strBytes) \ 16 - 1
             TxtLine = Hex((Convert(txtAddr.Text) + 16 * intCount) And &HFFFF).PadLeft(4, "0"c) & ": "
             For intByte = 0 To 15
-                TxtLine = TxtLine & Hex(AscW(TWp(16 * intCount + intByte))).PadLeft(2, "0"c) & If(intByte = 7, "   ", " ")
+                TxtLine = TxtLine & Hex(AscW(strBytes(16 * intCount + intByte))).PadLeft(2, "0"c) & If(intByte = 7, "   ", " ")
             Next intByte
             txtData.Text = txtData.Text & TxtLine & vbNewLine
         Next intCount
@@ -296,7 +296,7 @@ ErrorOpen:
     End Sub
 
     Private Sub cmdReadint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReadInt.Click
-        Dim bytAddr As Integer, ByteChksum As Byte, TWp As String, TxtLine As String, strByte As String
+        Dim bytAddr As Integer, ByteChksum As Byte, strBytes As String, TxtLine As String, strByte As String
         Dim strMsg As New System.Text.StringBuilder 'Declaring the StringBuilder
         Dim strMsg2 As New System.Text.StringBuilder
 
@@ -318,7 +318,7 @@ ErrorOpen:
 
         If optSelect(0).Checked = True Then
             lblStatus.Text = "Reading Main memory - - - "
-            TWp = ""
+            strBytes = ""
             txtData.Text = ""
             For bytAddr = 0 To 255
                 ' The bytes other than the checksum sum to 171+0+0+bytAddr+13. For address 0x10
@@ -341,7 +341,7 @@ ErrorOpen:
                     End If
                 End If
 
-                TWp = TWp & Mid(strData, 2, 1)
+                strBytes = strBytes & Mid(strData, 2, 1)
             Next bytAddr
             For bytAddr = 0 To 15
                 TxtLine = Hex(bytAddr * 16)
@@ -350,7 +350,7 @@ ErrorOpen:
                 ' ByteChksum is reused here as the column counter from 0 to 15. Mid is 1-based,
                 ' hence the +1.
                 For ByteChksum = 0 To 15
-                    strByte = Mid(TWp, bytAddr * 16 + ByteChksum + 1, 1)
+                    strByte = Mid(strBytes, bytAddr * 16 + ByteChksum + 1, 1)
                     strByte = Hex(System.Text.Encoding.GetEncoding(28591).GetBytes(strByte)(0))
                     If Len(strByte) = 1 Then strByte = "0" & strByte
                     TxtLine = TxtLine & strByte & " "
@@ -363,7 +363,7 @@ ErrorOpen:
             Next bytAddr
         ElseIf optSelect(1).Checked = True Then
             lblStatus.Text = "Reading Audio memory - - - "
-            TWp = ""
+            strBytes = ""
             txtData.Text = ""
             ' The upper bound of 256 gives 257 elements, so the "All Bytes" dump lists one more
             ' value than the 256 addresses read.
@@ -432,7 +432,7 @@ ErrorOpen:
         Else
             lblStatus.Text = "Reading Clock chip - - - "
             'The first 32 bytes of the clock chip is the configuration EEPROM for the clock chip.
-            TWp = ""
+            strBytes = ""
             txtData.Text = ""
             ' Only the first 32 bytes are read, which is the clock chip's configuration EEPROM,
             ' shown as two rows.
@@ -457,14 +457,14 @@ ErrorOpen:
                     End If
                 End If
 
-                TWp = TWp & Mid(strData, 2, 1)
+                strBytes = strBytes & Mid(strData, 2, 1)
             Next bytAddr
             For bytAddr = 0 To 1
                 TxtLine = Hex(bytAddr * 16)
                 If Len(TxtLine) = 1 Then TxtLine = "0" & TxtLine
                 TxtLine = TxtLine & ": "
                 For ByteChksum = 0 To 15
-                    strByte = Mid(TWp, bytAddr * 16 + ByteChksum + 1, 1)
+                    strByte = Mid(strBytes, bytAddr * 16 + ByteChksum + 1, 1)
                     strByte = Hex(System.Text.Encoding.GetEncoding(28591).GetBytes(strByte)(0))
                     If Len(strByte) = 1 Then strByte = "0" & strByte
                     TxtLine = TxtLine & strByte & " "

@@ -277,7 +277,7 @@ Partial Friend Class frmDiag
         'output to textbox or message box
         AllOff()
         Dim bytComplement As Byte = &HBF
-        Dim Int11 As Short
+        Dim intPortB As Short
         ' (256 - 191) Mod 256 = 65, so the byte sent is &H41, and &HBF + &H41 wraps to 0 within a
         ' byte.
         bytComplement = (256 - bytComplement) Mod 256
@@ -295,25 +295,25 @@ Partial Friend Class frmDiag
             ' Code page 28591 maps each character back to the byte of the same value, so the
             ' status byte arrives unchanged, 0 to 255. The reply needs at least two characters for
             ' this index to exist.
-            Int11 = System.Text.Encoding.GetEncoding(28591).GetBytes(Mid(strDecoded, 2, 1))(0)
+            intPortB = System.Text.Encoding.GetEncoding(28591).GetBytes(Mid(strDecoded, 2, 1))(0)
             ' Bits 0 to 3 are triggers 1 to 4, and a set bit reads Open. For &H05, triggers 1 and
             ' 3 are Open and 2 and 4 are Closed. The upper four bits are ignored.
-            If (Int11 And 1) Then
+            If (intPortB And 1) Then
                 strOutput = "Trigger 1 is Open." & vbCrLf
             Else
                 strOutput = "Trigger 1 is Closed." & vbCrLf
             End If
-            If (Int11 And 2) Then
+            If (intPortB And 2) Then
                 strOutput &= "Trigger 2 is Open." & vbCrLf
             Else
                 strOutput &= "Trigger 2 is Closed." & vbCrLf
             End If
-            If (Int11 And 4) Then
+            If (intPortB And 4) Then
                 strOutput &= "Trigger 3 is Open." & vbCrLf
             Else
                 strOutput &= "Trigger 3 is Closed." & vbCrLf
             End If
-            If (Int11 And 8) Then
+            If (intPortB And 8) Then
                 strOutput &= "Trigger 4 is Open." & vbCrLf
             Else
                 strOutput &= "Trigger 4 is Closed." & vbCrLf

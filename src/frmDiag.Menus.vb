@@ -168,7 +168,7 @@ ErrHandler:
 	
 	Public Sub mnuToolsClearmemory_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuToolsClearmemory.Click, cmdWrite.Click
         Dim i, intMD, intTemp As Integer
-        Dim intChecksum, intZero As Short
+        Dim intChecksum, intFill As Short
         Dim bytCount As Byte
 
         AllOff()
@@ -195,7 +195,7 @@ ErrHandler:
             MsgBox("FF data max!")
             Exit Sub
         End If
-        intZero = Convert((txtEEdata.Text))
+        intFill = Convert((txtEEdata.Text))
         DiagMuxSet()
         Timer1.Enabled = True
         While Timer1.Enabled
@@ -243,8 +243,8 @@ ErrHandler:
                 frmMain1.SaxComm.Output = 172
                 intChecksum = 172
                 For i = 1 To 64
-                    frmMain1.SaxComm.Output = CByte(intZero)
-                    intChecksum = (intChecksum + intZero) Mod 256
+                    frmMain1.SaxComm.Output = CByte(intFill)
+                    intChecksum = (intChecksum + intFill) Mod 256
                 Next i
                 intChecksum = (intChecksum + 13) Mod 256 'Add CR
                 intChecksum = (256 - intChecksum) Mod 256
@@ -265,8 +265,8 @@ ErrHandler:
         intChecksum = 172
         ' This runs 64 times, the same as the 1 To 64 loop above.
         For i = 66 To 129
-            frmMain1.SaxComm.Output = CByte(intZero)
-            intChecksum = (intChecksum + intZero) Mod 256
+            frmMain1.SaxComm.Output = CByte(intFill)
+            intChecksum = (intChecksum + intFill) Mod 256
         Next i
         intChecksum = (intChecksum + 13) Mod 256 'Add CR
         intChecksum = (256 - intChecksum) Mod 256
