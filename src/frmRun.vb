@@ -36,7 +36,7 @@ Friend Class frmRun
 	'
 	' EFFECTS: CLOSES THE FORM ON CANCEL
     Private Sub cmdStart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdStart.Click
-        Dim NStart  As Short
+        Dim intChecksum  As Short
         Dim RecCnt	As Short
         Dim outs1	As String
         Dim ins1	As String
@@ -87,21 +87,21 @@ Friend Class frmRun
         End While
 
 		'Check FLAGS4 for Software Lockout
-        NStart = 171
+        intChecksum = 171
         ' The checksum byte makes all six frame bytes sum to 0 mod 256. For this FLAGS4 read:
-        ' 171+1+0+56+13 = 241, so NStart = 256-241 = 15.
-        NStart = (NStart + 1) Mod 256
-        NStart = (NStart + 56) Mod 256
-        NStart = (NStart + 13) Mod 256
+        ' 171+1+0+56+13 = 241, so intChecksum = 256-241 = 15.
+        intChecksum = (intChecksum + 1) Mod 256
+        intChecksum = (intChecksum + 56) Mod 256
+        intChecksum = (intChecksum + 13) Mod 256
         ' The outer Mod turns a sum that is already 0 into 0 rather than 256, which would not fit
         ' in a byte.
-        NStart = (256 - NStart) Mod 256
+        intChecksum = (256 - intChecksum) Mod 256
 
         frmMain1.SaxComm.InputLen = 4
         frmMain1.SaxComm.InTimeOut = 2000
         ' Frame layout is command, 1, data, register, checksum, CR. A read (171) sends data 0 and
         ' expects a 4-character reply with the register value in the second character.
-        frmMain1.SaxComm.OutputArray = New Byte() {171, 1, 0, 56, NStart, 13}
+        frmMain1.SaxComm.OutputArray = New Byte() {171, 1, 0, 56, intChecksum, 13}
         ins1 = frmMain1.SaxComm.Input
         If Len(ins1) <> 4 Then
             MsgBox("ERROR on FLAGS4 read")
@@ -110,15 +110,15 @@ Friend Class frmRun
         outs1 = Mid(ins1, 2, 1)
 
 		'Check FLAGS6 for Running Indication
-		NStart = 171
-        NStart = (NStart + 1) Mod 256
-        NStart = (NStart + 58) Mod 256
-        NStart = (NStart + 13) Mod 256
-        NStart = (256 - NStart) Mod 256
+		intChecksum = 171
+        intChecksum = (intChecksum + 1) Mod 256
+        intChecksum = (intChecksum + 58) Mod 256
+        intChecksum = (intChecksum + 13) Mod 256
+        intChecksum = (256 - intChecksum) Mod 256
 
         frmMain1.SaxComm.InputLen = 4
         frmMain1.SaxComm.InTimeOut = 2000
-        frmMain1.SaxComm.OutputArray = New Byte() {171, 1, 0, 58, NStart, 13}
+        frmMain1.SaxComm.OutputArray = New Byte() {171, 1, 0, 58, intChecksum, 13}
         ins1 = frmMain1.SaxComm.Input
         If Len(ins1) <> 4 Then
             MsgBox("ERROR on FLAGS6 read")
@@ -136,15 +136,15 @@ Friend Class frmRun
                 ' 16 is the Software Lockout bit of FLAGS6; all other bits read above are written
                 ' back as they were.
                 sCheck = sCheck Or 16
-                NStart = 170
-                NStart = (NStart + 1) Mod 256
-                NStart = (NStart + sCheck) Mod 256
-                NStart = (NStart + 58) Mod 256
-                NStart = (NStart + 13) Mod 256
-                NStart = (256 - NStart) Mod 256
+                intChecksum = 170
+                intChecksum = (intChecksum + 1) Mod 256
+                intChecksum = (intChecksum + sCheck) Mod 256
+                intChecksum = (intChecksum + 58) Mod 256
+                intChecksum = (intChecksum + 13) Mod 256
+                intChecksum = (256 - intChecksum) Mod 256
                 frmMain1.SaxComm.InputLen = 2
                 frmMain1.SaxComm.InTimeOut = 2000
-                frmMain1.SaxComm.OutputArray = New Byte() {170, 1, sCheck, 58, NStart, 13}
+                frmMain1.SaxComm.OutputArray = New Byte() {170, 1, sCheck, 58, intChecksum, 13}
                 ins1 = frmMain1.SaxComm.Input
                 ' A write counts as accepted only when the reply is exactly "S" followed by CR.
                 If ins1 <> "S" & Chr(13) Then
@@ -157,15 +157,15 @@ Friend Class frmRun
                 sCheck = System.Text.Encoding.GetEncoding(28591).GetBytes(outs2)(0)
                 ' 239 = 255-16, so only the lockout bit is cleared.
                 sCheck = sCheck And 239
-                NStart = 170
-                NStart = (NStart + 1) Mod 256
-                NStart = (NStart + sCheck) Mod 256
-                NStart = (NStart + 58) Mod 256
-                NStart = (NStart + 13) Mod 256
-                NStart = (256 - NStart) Mod 256
+                intChecksum = 170
+                intChecksum = (intChecksum + 1) Mod 256
+                intChecksum = (intChecksum + sCheck) Mod 256
+                intChecksum = (intChecksum + 58) Mod 256
+                intChecksum = (intChecksum + 13) Mod 256
+                intChecksum = (256 - intChecksum) Mod 256
                 frmMain1.SaxComm.InputLen = 2
                 frmMain1.SaxComm.InTimeOut = 2000
-                frmMain1.SaxComm.OutputArray = New Byte() {170, 1, sCheck, 58, NStart, 13}
+                frmMain1.SaxComm.OutputArray = New Byte() {170, 1, sCheck, 58, intChecksum, 13}
                 ins1 = frmMain1.SaxComm.Input
                 If ins1 <> "S" & Chr(13) Then
                     MsgBox("ERROR on FLAGS6 write")
@@ -178,15 +178,15 @@ Friend Class frmRun
         If chkRelayOn.CheckState = System.Windows.Forms.CheckState.Checked Then
 
             'Set the Run Time bit
-            NStart = 170
-            NStart = (NStart + 1) Mod 256
-            NStart = (NStart + 2) Mod 256
-            NStart = (NStart + 110) Mod 256
-            NStart = (NStart + 13) Mod 256
-            NStart = (256 - NStart) Mod 256
+            intChecksum = 170
+            intChecksum = (intChecksum + 1) Mod 256
+            intChecksum = (intChecksum + 2) Mod 256
+            intChecksum = (intChecksum + 110) Mod 256
+            intChecksum = (intChecksum + 13) Mod 256
+            intChecksum = (256 - intChecksum) Mod 256
             frmMain1.SaxComm.InputLen = 2
             frmMain1.SaxComm.InTimeOut = 2000
-            frmMain1.SaxComm.OutputArray = New Byte() {170, 1, 2, 110, NStart, 13}
+            frmMain1.SaxComm.OutputArray = New Byte() {170, 1, 2, 110, intChecksum, 13}
             ins1 = frmMain1.SaxComm.Input
             If ins1 <> "S" & Chr(13) Then
                 MsgBox("ERROR on RLTIME write")
@@ -194,18 +194,18 @@ Friend Class frmRun
             End If
 
             'Set the Relay On bit
-            NStart = 170
-            NStart = (NStart + 1) Mod 256
+            intChecksum = 170
+            intChecksum = (intChecksum + 1) Mod 256
             sCheck = System.Text.Encoding.GetEncoding(28591).GetBytes(outs1)(0)
             ' Sets bits 0 and 1 (mask 3) of the FLAGS4 value read earlier, keeping its other bits.
             sCheck = sCheck Or 3
-            NStart = (NStart + sCheck) Mod 256
-            NStart = (NStart + 56) Mod 256
-            NStart = (NStart + 13) Mod 256
-            NStart = (256 - NStart) Mod 256
+            intChecksum = (intChecksum + sCheck) Mod 256
+            intChecksum = (intChecksum + 56) Mod 256
+            intChecksum = (intChecksum + 13) Mod 256
+            intChecksum = (256 - intChecksum) Mod 256
             frmMain1.SaxComm.InputLen = 2
             frmMain1.SaxComm.InTimeOut = 2000
-            frmMain1.SaxComm.OutputArray = New Byte() {170, 1, sCheck, 56, NStart, 13}
+            frmMain1.SaxComm.OutputArray = New Byte() {170, 1, sCheck, 56, intChecksum, 13}
             ins1 = frmMain1.SaxComm.Input
             If ins1 <> "S" & Chr(13) Then
                 MsgBox("ERROR on FLAGS4 write")
@@ -214,32 +214,32 @@ Friend Class frmRun
         Else
 
             'Clear the Runtime bit and the Relay On bit
-			NStart = 170
-            NStart = (NStart + 1) Mod 256
-            NStart = (NStart + 110) Mod 256
-            NStart = (NStart + 13) Mod 256
-            NStart = (256 - NStart) Mod 256
+			intChecksum = 170
+            intChecksum = (intChecksum + 1) Mod 256
+            intChecksum = (intChecksum + 110) Mod 256
+            intChecksum = (intChecksum + 13) Mod 256
+            intChecksum = (256 - intChecksum) Mod 256
             frmMain1.SaxComm.InputLen = 2
             frmMain1.SaxComm.InTimeOut = 2000
-            frmMain1.SaxComm.OutputArray = New Byte() {170, 1, 0, 110, NStart, 13}
+            frmMain1.SaxComm.OutputArray = New Byte() {170, 1, 0, 110, intChecksum, 13}
             ins1 = frmMain1.SaxComm.Input
             If ins1 <> "S" & Chr(13) Then
                 MsgBox("ERROR on FLAGS4 write")
                 Exit Sub
             End If
 
-            NStart = 170
-            NStart = (NStart + 1) Mod 256
+            intChecksum = 170
+            intChecksum = (intChecksum + 1) Mod 256
             sCheck = System.Text.Encoding.GetEncoding(28591).GetBytes(outs1)(0)
             ' 252 = 255-3, clearing the same two bits that are set above.
             sCheck = sCheck And 252
-            NStart = (NStart + sCheck) Mod 256
-            NStart = (NStart + 56) Mod 256
-            NStart = (NStart + 13) Mod 256
-            NStart = (256 - NStart) Mod 256
+            intChecksum = (intChecksum + sCheck) Mod 256
+            intChecksum = (intChecksum + 56) Mod 256
+            intChecksum = (intChecksum + 13) Mod 256
+            intChecksum = (256 - intChecksum) Mod 256
             frmMain1.SaxComm.InputLen = 2
             frmMain1.SaxComm.InTimeOut = 2000
-            frmMain1.SaxComm.OutputArray = New Byte() {170, 1, sCheck, 56, NStart, 13}
+            frmMain1.SaxComm.OutputArray = New Byte() {170, 1, sCheck, 56, intChecksum, 13}
             ins1 = frmMain1.SaxComm.Input
             If ins1 <> "S" & Chr(13) Then
                 MsgBox("ERROR on FLAGS4 write")
@@ -249,7 +249,7 @@ Friend Class frmRun
         End If
 
 		'Begin Running!
-		NStart = 173
+		intChecksum = 173
 		' Text starting with "1" yields a two-digit number, so "12-..." sends 12; Val stops at the
 		' first non-digit, so "1-..." still gives 1. "Automatically Switch Schedules" gives
 		' Val("A") = 0, so schedule 0 is sent.
@@ -260,12 +260,12 @@ Friend Class frmRun
 		End If
 		' The start frame's second byte is 0, so there is no +1 here. For schedule 3: 173+3+13 =
 		' 189, checksum 67.
-		NStart = (NStart + Val(outs1)) Mod 256
-		NStart = (NStart + 13) Mod 256
-		NStart = (256 - NStart) Mod 256
+		intChecksum = (intChecksum + Val(outs1)) Mod 256
+		intChecksum = (intChecksum + 13) Mod 256
+		intChecksum = (256 - intChecksum) Mod 256
         frmMain1.SaxComm.InputLen = 2
         frmMain1.SaxComm.InTimeOut = 1000
-        frmMain1.SaxComm.OutputArray = New Byte() {173, 0, 0, Val(outs1), NStart, 13}
+        frmMain1.SaxComm.OutputArray = New Byte() {173, 0, 0, Val(outs1), intChecksum, 13}
         ins1 = frmMain1.SaxComm.Input
         ' Only the first character of the start reply is compared.
         If Strings.Left(ins1, 1) <> "S" Then
@@ -290,7 +290,7 @@ Friend Class frmRun
 	
 	'UPGRADE_WARNING: Event frmRun.Load may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
     Private Sub frmRun_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim NStart As Short
+        Dim intChecksum As Short
         Dim ins1 As String
         Dim RecCnt As Short
 
@@ -312,15 +312,15 @@ Friend Class frmRun
         If cmbSchedules.Items.Count Then cmbSchedules.Text = cmbSchedules.Items.Item(0).ToString
 
         'Read PortB, set Relay On and disable checkboxes if the bit is set
-        NStart = 171
-        NStart = (NStart + 1) Mod 256
-        NStart = (NStart + 6) Mod 256
-        NStart = (NStart + 13) Mod 256
-        NStart = (256 - NStart) Mod 256
+        intChecksum = 171
+        intChecksum = (intChecksum + 1) Mod 256
+        intChecksum = (intChecksum + 6) Mod 256
+        intChecksum = (intChecksum + 13) Mod 256
+        intChecksum = (256 - intChecksum) Mod 256
 
         frmMain1.SaxComm.InputLen = 4
         frmMain1.SaxComm.InTimeOut = 1000
-        frmMain1.SaxComm.OutputArray = New Byte() {171, 1, 0, 6, NStart, 13}
+        frmMain1.SaxComm.OutputArray = New Byte() {171, 1, 0, 6, intChecksum, 13}
         ins1 = frmMain1.SaxComm.Input
         If Strings.Left(ins1, 1) <> "[" Then
             MsgBox("ERROR on PortB read")
