@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
 Partial Friend Class frmMain1
     Inherits System.Windows.Forms.Form
 
